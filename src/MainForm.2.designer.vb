@@ -1,0 +1,55 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkShowLocalCoordinate As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkShowMesh As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkshowresult As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkshowload As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkshowreal As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkshowNum As System.Windows.Forms.CheckBox
+    Friend WithEvents COMMAND_TREE As System.Windows.Forms.TreeView
+    Friend WithEvents LabelResult As System.Windows.Forms.Label
+    Friend WithEvents LabeLoadName As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents M_File As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_NewProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_OpenProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_SaveProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_SaveAsProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menufile6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menufile5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menufile4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menufile3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menufile2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menufile1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MRobot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_ExitProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents M_CopyIMg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents M_View As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_windowsPan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_WindowsRotate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_WindowsZooming As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_WindowsZoom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents m_XY As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_Yz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_Xz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_ParameterInput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents M_Computting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_AllCompute As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_Result As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_LoadResult As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents M_ForceCombinationResult As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_ForceEnvelopeResult As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+End Class
