@@ -532,8 +532,8 @@ Public Class Compute
         mydataset.Tables("Support").Clear()
         mydataset.Tables("FaceSection").Clear()
 
-        StructureData.AddSupports(Supports, "")
-        StructureData.AddFaceSections(FaceSections, "")
+        StructureKit.StructureData.AddSupports(Supports, "")
+        StructureKit.StructureData.AddFaceSections(FaceSections, "")
 
 
         '无施工过程荷载作用
@@ -546,7 +546,7 @@ Public Class Compute
         ' The step number is the first argument of AddStepSolveParameter. The cover-edge support
         ' is disabled in steps 1, 3 and 4, so it acts only in step 2.
         r3.DisablePropertyList.Supports.Add(CoverEdgeSupportID)
-        StructureData.AddStepSolveParameter(1, r3)
+        StructureKit.StructureData.AddStepSolveParameter(1, r3)
 
 
         '步骤1，预制板搁置阶段
@@ -556,7 +556,7 @@ Public Class Compute
         r3.DisablePropertyList.Supports.Add(BottomSimpleSupportID)
         r3.DisablePropertyList.EdgeReleases.Add(BottomSimpleReleaseID)
         r3.PropertyChangeToList.FaceSections.Add(New EsID2(DownBucketFloorBottomHID, DownBucketFloorUpHID))
-        StructureData.AddStepSolveParameter(2, r3)
+        StructureKit.StructureData.AddStepSolveParameter(2, r3)
 
         '步骤3，浮游阶段
         r3 = New EsStepSolveParameter
@@ -572,7 +572,7 @@ Public Class Compute
         r3.PropertyChangeToList.FaceSections.Add(New EsID2(BottomBucketMidlePlateHorizonBoardSectionID, BottomBucketMidlePlateHorizonBoardAirExhaustSectionID))
         r3.PropertyChangeToList.FaceSections.Add(New EsID2(DownBucketFloorBottomHID, DownBucketFloorUpHID))
 
-        StructureData.AddStepSolveParameter(3, r3)
+        StructureKit.StructureData.AddStepSolveParameter(3, r3)
 
         '步骤4，使用阶段
         r3 = New EsStepSolveParameter
@@ -584,7 +584,7 @@ Public Class Compute
         r3.PropertyChangeToList.FaceSections.Add(New EsID2(BottomBucketMidlePlateVerticalBoardSectionID, BottomBucketMidlePlateVerticalBoardUsingSectionID))
         r3.PropertyChangeToList.FaceSections.Add(New EsID2(BottomBucketMidlePlateHorizonBoardSectionID, BottomBucketMidlePlateHorizonBoardUsingSectionID))
         r3.PropertyChangeToList.FaceSections.Add(New EsID2(DownBucketFloorBottomHID, DownBucketFloorUpHID))
-        StructureData.AddStepSolveParameter(4, r3)
+        StructureKit.StructureData.AddStepSolveParameter(4, r3)
 
         '添加施工过率线单元
         mydataset.Tables("AverageResultEdges").Clear()

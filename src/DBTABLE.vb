@@ -296,11 +296,137 @@ Public Class DBTABLE
         End Set
     End Property
 
-    Public ReadOnly Property Table(ByVal Title As String, ByVal SlectTable As String, ByVal TableMapping As String, ByVal Orderby As String, ByVal Filter As String) As DataTable
+    ''' <summary>
+    ''' Binds the grid to value, a table of the DataSet that also holds the lookup tables. Title lists
+    ''' the shown columns as "col AS [title]" or "T.col AS [title]". When T is one of the tables in
+    ''' SlectTable, the column shows T.col for the key joined in TableMapping ("T.key=Source.col AND
+    ''' ..."). An unqualified col is looked up in the bound table first, then in SlectTable. Filter and
+    ''' Orderby become the RowFilter and Sort of value.DefaultView, with "TableName." prefixes removed.
+    ''' TITLES(i, k) describes grid column i: k = 0 the table named in the title, 1 the column of value,
+    ''' 2 the title, 3 the lookup table ("" for a plain column), 4 its key column, 5 its shown column.
+    ''' </summary>
+    Public Property Table(ByVal Title As String, ByVal SlectTable As String, ByVal TableMapping As String, ByVal Orderby As String, ByVal Filter As String) As DataTable
         Get
             Return M_SourceTable
         End Get
+        Set(ByVal value As DataTable)
+            On Error Resume Next
+            Dim i As Integer
+            Dim k As Integer
+            M_SourceTable = value
+            If Not IsNothing(value.DataSet) Then M_Database = value.DataSet
+            TABLENAME = value.TableName
+            M_COMMAND = Title
+            m_IsTableData = True
+            MAPPING = Split(TableMapping, " and ", -1, CompareMethod.Text)
+            Dim Joined As String = "," & Replace(SlectTable, " ", "") & ","
+            Dim TableArray() As String = Split(TABLENAME & IIf(Trim(SlectTable) = "", "", "," & SlectTable), ",")
 
+            ' Titles are split on the commas outside the [ ] brackets.
+            Dim Items As New List(Of String)
+            For Each Item As String In Split(Title, ",")
+                If Items.Count > 0 AndAlso InStr(Items(Items.Count - 1), "[") > InStr(Items(Items.Count - 1), "]") Then
+                    Items(Items.Count - 1) = Items(Items.Count - 1) & "," & Item
+                Else
+                    Items.Add(Item)
+                End If
+            Next
+            ReDim TITLES(Items.Count - 1, 5)
+            For i = 0 To Items.Count - 1
+                Dim Expr As String = Trim(Items(i))
+                k = InStr(Expr, "[")
+                If k > 0 Then
+                    TITLES(i, 2) = Split(Mid(Expr, k + 1), "]")(0)
+                    Expr = Trim(Strings.Left(Expr, k - 1))
+                    If Expr Like "* AS" Then Expr = Trim(Strings.Left(Expr, Len(Expr) - 3))
+                End If
+                k = InStrRev(Expr, ".")
+                Dim LookTable As String = Trim(Strings.Left(Expr, Math.Max(k - 1, 0)))
+                Dim Col As String = Trim(Mid(Expr, k + 1))
+                TITLES(i, 0) = LookTable
+                TITLES(i, 1) = Col
+                TITLES(i, 3) = ""
+                If TITLES(i, 2) = "" Then TITLES(i, 2) = Col
+                Dim IsJoined As Boolean = False
+                IsJoined = LookTable <> "" And LookTable <> TABLENAME And InStr(Joined, "," & LookTable & ",", CompareMethod.Text) > 0
+                If Not IsJoined Then
+                    Get_table_mapping(Col, TableArray, LookTable)
+                    IsJoined = LookTable <> "" And LookTable <> TABLENAME And InStr(Joined, "," & LookTable & ",", CompareMethod.Text) > 0
+                End If
+                ' A lookup column stores the key: the clause "LookTable.key=Other.col" (either side)
+                ' names the key and the column of value holding it.
+                If IsJoined Then
+                    For Each Clause As String In MAPPING
+                        Dim Sides() As String = Split(Clause, "=")
+                        If UBound(Sides) = 1 Then
+                            For k = 0 To 1
+                                If Trim(Split(Sides(k), ".")(0)) = LookTable Then
+                                    TITLES(i, 1) = Trim(Mid(Sides(1 - k), InStrRev(Sides(1 - k), ".") + 1))
+                                    TITLES(i, 3) = LookTable
+                                    TITLES(i, 4) = Trim(Mid(Sides(k), InStrRev(Sides(k), ".") + 1))
+                                    TITLES(i, 5) = Col
+                                End If
+                            Next
+                        End If
+                    Next
+                End If
+                ' Names are taken as the tables spell them, whatever case the title uses.
+                TITLES(i, 1) = value.Columns(TITLES(i, 1)).ColumnName
+                If TITLES(i, 3) <> "" Then
+                    TITLES(i, 4) = M_Database.Tables(TITLES(i, 3)).Columns(TITLES(i, 4)).ColumnName
+                    TITLES(i, 5) = M_Database.Tables(TITLES(i, 3)).Columns(TITLES(i, 5)).ColumnName
+                    TITLES(i, 3) = M_Database.Tables(TITLES(i, 3)).TableName
+                End If
+            Next
+
+            m_RowFilter = Replace(Filter, TABLENAME & ".", "", 1, -1, CompareMethod.Text) & ""
+            m_Sort = Replace(Orderby, TABLENAME & ".", "", 1, -1, CompareMethod.Text) & ""
+            ' M_FixValue holds the "col=value" clauses of the filter.
+            Dim FixClauses() As String = Split(m_RowFilter, " and ", -1, CompareMethod.Text)
+            ReDim M_FixValue(UBound(FixClauses), 1)
+            For i = 0 To UBound(FixClauses)
+                If UBound(Split(FixClauses(i), "=")) = 1 And Not FixClauses(i) Like "*[<>!]=*" Then
+                    M_FixValue(i, 0) = Trim(Split(FixClauses(i), "=")(0))
+                    M_FixValue(i, 1) = Trim(Split(FixClauses(i), "=")(1))
+                End If
+            Next
+            DeleteTable = value.Clone
+            AddedRowList = New List(Of DataRow)
+            DeletedRowList = New List(Of DataRow)
+            ChangedFromRowList = New List(Of DataRow)
+            ChangedToRowList = New List(Of DataRow)
+
+            ' One grid column per title, named after its column of value. A lookup column is a combo
+            ' box over its own view of the lookup table, so the cell value is the key.
+            DataGridView1.DataSource = Nothing
+            DataGridView1.AutoGenerateColumns = False
+            DataGridView1.Columns.Clear()
+            For i = 0 To UBound(TITLES)
+                Dim Column As DataGridViewColumn
+                Dim IsBoolean As Boolean = False
+                IsBoolean = value.Columns(TITLES(i, 1)).DataType Is GetType(Boolean)
+                If TITLES(i, 3) <> "" Then
+                    Dim Combo As New DataGridViewComboBoxColumn
+                    Combo.DataSource = New DataView(M_Database.Tables(TITLES(i, 3)))
+                    Combo.ValueMember = TITLES(i, 4)
+                    Combo.DisplayMember = TITLES(i, 5)
+                    Combo.DisplayStyleForCurrentCellOnly = True
+                    Column = Combo
+                ElseIf IsBoolean Then
+                    Column = New DataGridViewCheckBoxColumn
+                Else
+                    Column = New DataGridViewTextBoxColumn
+                End If
+                Column.Name = TITLES(i, 1)
+                Column.DataPropertyName = TITLES(i, 1)
+                Column.HeaderText = TITLES(i, 2)
+                Column.SortMode = DataGridViewColumnSortMode.NotSortable
+                DataGridView1.Columns.Add(Column)
+            Next
+            value.DefaultView.RowFilter = m_RowFilter
+            value.DefaultView.Sort = m_Sort
+            DataGridView1.DataSource = value
+        End Set
     End Property
     ''' <summary>
     ''' Finds the first table in TABLEEARRAY that has a column named Field, ignoring case. table is
@@ -560,7 +686,7 @@ Public Class DBTABLE
             DataGridView1.RowHeadersWidth = value
         End Set
     End Property
-    Public Property Backcolor(ByVal col As Integer, ByVal ROW As Integer) As Color
+    Public Overloads Property Backcolor(ByVal col As Integer, ByVal ROW As Integer) As Color
         Get
             Return DataGridView1.Item(col, ROW).Style.BackColor
         End Get

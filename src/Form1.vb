@@ -529,7 +529,7 @@ Partial Public Class MainForm
         Frm.ShowDialog()
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox3.SelectedIndexChanged
         If IsWindowsOk = False Then Return
         ' Steps are numbered from 1, so combo index 0 selects step 1.
         EasyDB.StructureKit.GetWindow.ViewSet.CurrentStep = ComboBox3.SelectedIndex + 1
@@ -644,4 +644,29 @@ Class TreeNodeform
     Public Delegate Sub Command()
     Public Delegate Sub Command1(ByVal sender As Object, ByVal e As EventArgs)
 
+End Class
+
+''' <summary>
+''' 数据表查看: shows the kit DataSet's tables, the one chosen in the list at a time.
+''' </summary>
+Public Class Form1
+    Inherits Form
+
+    Friend WithEvents TableList As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend WithEvents TableGrid As New DataGridView With {.Dock = DockStyle.Fill}
+
+    Public Sub New()
+        Text = "数据表查看"
+        Size = New Size(800, 600)
+        Controls.Add(TableGrid)
+        Controls.Add(TableList)
+        For Each dt As DataTable In EasyDB.StructureKit.GetData().Tables
+            TableList.Items.Add(dt.TableName)
+        Next
+        If TableList.Items.Count > 0 Then TableList.SelectedIndex = 0
+    End Sub
+
+    Private Sub TableList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TableList.SelectedIndexChanged
+        TableGrid.DataSource = EasyDB.StructureKit.GetData().Tables(CStr(TableList.SelectedItem))
+    End Sub
 End Class

@@ -33,7 +33,7 @@ Partial Public Class FormBucketInput
     Friend WithEvents StandardBucketPadding As System.Windows.Forms.ComboBox
     Friend WithEvents TXTRelativeDistance As System.Windows.Forms.TextBox
     Friend WithEvents Label68 As System.Windows.Forms.Label
-    Friend WithEvents Dbtable_BeamPlane As EsTool.DBTABLE
+    Friend WithEvents Dbtable_BeamPlane As DBTABLE
     ''' <summary>
     ''' Short type names from here on compile only because System.Windows.Forms is imported at
     ''' project level. This file imports only System.Drawing.Drawing2D, so removing that

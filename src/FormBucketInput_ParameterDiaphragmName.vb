@@ -167,7 +167,7 @@ Partial Public Class FormBucketInput
         EasyDB.StructureKit.GetData.Tables("CohesionBucket").AcceptChanges()
     End Sub
 
-    Private Sub FormBucketInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormBucketInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any failing Show step is skipped silently, and the remaining steps and DrawPlate still
         ' run.
         On Error Resume Next

@@ -52,10 +52,10 @@ Partial Class FormWorkParameterInput
         Me.TXTBuriedDepth = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.LocalPressureTable = New EasyBaseTable.DBTABLE()
+        Me.LocalPressureTable = New DBTABLE()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.Dbtable2 = New EasyBaseTable.DBTABLE()
+        Me.Dbtable2 = New DBTABLE()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
@@ -679,7 +679,7 @@ Partial Class FormWorkParameterInput
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents LocalPressureTable As EasyBaseTable.DBTABLE
+    Friend WithEvents LocalPressureTable As DBTABLE
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
     Friend WithEvents TXTSwimFreeBoardH As System.Windows.Forms.TextBox
     Friend WithEvents Label32 As System.Windows.Forms.Label
@@ -687,7 +687,7 @@ Partial Class FormWorkParameterInput
     Friend WithEvents TXTQ As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents Dbtable2 As EasyBaseTable.DBTABLE
+    Friend WithEvents Dbtable2 As DBTABLE
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label16 As System.Windows.Forms.Label

@@ -28,7 +28,7 @@ Public Class FrmForceCombinationResult
     Dbtable1.Table("PlaneForceResultLocation.Name as [位置],M as [M(kNm/m)],Q as [Q(kN/m)],S as [应力S(kPa)]",
                    "PlaneForceResultLocation",
                    "PlaneForceCombinationResult.Location=PlaneForceResultLocation.Location", "",
-                   "CombinationID=" & CombinationID, mydataset.Tables("PlaneForceCombinationResult"))
+                   "CombinationID=" & CombinationID) = mydataset.Tables("PlaneForceCombinationResult")
     ' Sizes scale with MonitorScale, e.g. 45 at 1.25 gives 56.
     Dbtable1.ColumnHeadersHeight = CInt(45 * MonitorScale)
     Dbtable1.RowHeadersWidth = CInt(25 * MonitorScale)
@@ -37,7 +37,7 @@ Public Class FrmForceCombinationResult
     Dbtable1.ColWidth(0) = CInt(150 * MonitorScale)
 
     Dbtable2.Database = mydataset
-    Dbtable2.Table("BeamID as [梁],MinM As [弯矩MinM(kNm)],MaxM As [弯矩MaxM(kNm)],MaxQ As [剪力Q(kN)],Maxu as [位移U(mm)]", "", "", "BeamID", "CombinationID=" & CombinationID, mydataset.Tables("BeamForceCombinationResult"))
+    Dbtable2.Table("BeamID as [梁],MinM As [弯矩MinM(kNm)],MaxM As [弯矩MaxM(kNm)],MaxQ As [剪力Q(kN)],Maxu as [位移U(mm)]", "", "", "BeamID", "CombinationID=" & CombinationID) = mydataset.Tables("BeamForceCombinationResult")
 
     Dbtable2.ColumnHeadersHeight = CInt(45 * MonitorScale)
     Dbtable2.RowHeadersWidth = CInt(25 * MonitorScale)

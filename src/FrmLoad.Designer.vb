@@ -25,7 +25,7 @@ Partial Class FrmLoad
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmLoad))
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPageLoadDefine = New System.Windows.Forms.TabPage()
-        Me.DbtableLoad = New EsBP.DBTABLE()
+        Me.DbtableLoad = New DBTABLE()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.txtName = New System.Windows.Forms.TextBox()
         Me.CBOLOAD = New System.Windows.Forms.ComboBox()
@@ -36,14 +36,14 @@ Partial Class FrmLoad
         Me.TabPageLoadParameter = New System.Windows.Forms.TabPage()
         Me.PicTX = New System.Windows.Forms.PictureBox()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.DbtableGroundConcentrateLoad = New EsBP.DBTable()
-        Me.DbtableGroundUniformLoad = New EsBP.DBTable()
+        Me.DbtableGroundConcentrateLoad = New DBTABLE()
+        Me.DbtableGroundUniformLoad = New DBTABLE()
         Me.TabPageDesignLoadCombination = New System.Windows.Forms.TabPage()
         Me.TabControl3 = New System.Windows.Forms.TabControl()
         Me.TabPage6 = New System.Windows.Forms.TabPage()
         Me.ListDesignLoadCombination = New System.Windows.Forms.CheckedListBox()
         Me.TabPage7 = New System.Windows.Forms.TabPage()
-        Me.DbtableDesignLoadCombination = New EsBP.DBTABLE()
+        Me.DbtableDesignLoadCombination = New DBTABLE()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboCombination = New System.Windows.Forms.ComboBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
@@ -540,7 +540,7 @@ Partial Class FrmLoad
     End Sub
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPageLoadDefine As System.Windows.Forms.TabPage
-    Friend WithEvents DbtableLoad As EsBP.DBTABLE
+    Friend WithEvents DbtableLoad As DBTABLE
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents txtName As System.Windows.Forms.TextBox
     Friend WithEvents CBOLOAD As System.Windows.Forms.ComboBox
@@ -560,14 +560,14 @@ Partial Class FrmLoad
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
-    Friend WithEvents DbtableDesignLoadCombination As EsBP.DBTABLE
+    Friend WithEvents DbtableDesignLoadCombination As DBTABLE
     Friend WithEvents cmddeletecombination As System.Windows.Forms.Button
     Friend WithEvents cmddeleteallcombination As System.Windows.Forms.Button
     Friend WithEvents cmdaddcombination As System.Windows.Forms.Button
     Protected Friend WithEvents TabControl3 As TabControl
     Friend WithEvents DataGridView1 As DataGridView
-    Friend WithEvents DbtableGroundConcentrateLoad As EsBP.DBTable
+    Friend WithEvents DbtableGroundConcentrateLoad As DBTABLE
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents DbtableGroundUniformLoad As EsBP.DBTable
+    Friend WithEvents DbtableGroundUniformLoad As DBTABLE
     Friend WithEvents PicTX As PictureBox
 End Class

@@ -265,7 +265,7 @@ Public Class FrmLoad
                 dr("WaterLevel") = Row("WaterLevel")
                 dr("Name") = Row("Name")
                 dr("LoadSeismicCombinationCoeff") = 1.0
-                dr("LLoadStableCoeff") = Row("LLoadStableCoeff")
+                dr("LoadStableCoeff") = Row("LoadStableCoeff")
 
                 ' Ultimate types (0 to 2) take LoadCoeff, and only the seismic type uses the
                 ' seismic combination factor. Serviceability types use 1.0, except the

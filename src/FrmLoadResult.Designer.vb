@@ -28,9 +28,9 @@ Partial Class FrmLoadResult
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.Dbtable1 = New EasyFiniteElement.DBTABLE()
+        Me.Dbtable1 = New DBTABLE()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
-        Me.Dbtable2 = New EasyFiniteElement.DBTABLE()
+        Me.Dbtable2 = New DBTABLE()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CBOLoad = New System.Windows.Forms.ComboBox()
         Me.TabControl1.SuspendLayout()
@@ -212,9 +212,9 @@ Partial Class FrmLoadResult
     Friend WithEvents TabControl1 As TabControl
     Friend WithEvents TabPage1 As TabPage
     Friend WithEvents TabPage2 As TabPage
-    Friend WithEvents Dbtable2 As EasyFiniteElement.DBTABLE
+    Friend WithEvents Dbtable2 As DBTABLE
     Friend WithEvents Label1 As Label
     Friend WithEvents CBOLoad As ComboBox
-    Friend WithEvents Dbtable1 As EasyFiniteElement.DBTABLE
+    Friend WithEvents Dbtable1 As DBTABLE
     Friend WithEvents Label2 As Label
 End Class

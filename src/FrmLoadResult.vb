@@ -13,15 +13,15 @@ Public Class FrmLoadResult
         On Error Resume Next
         Dim CalLoadRow As DataRow
         ' Cleared first so reopening the form does not duplicate the load list.
-        StructureKit.GetData.Tables("TempLoad1").Clear()
+        StructureKit.GetData.Tables("DesignTempLoad1").Clear()
         ' Keeps positive IDs outside 100 to 200 inclusive, so ID 81 is listed and ID 150 is not.
         For Each CalLoadRow In StructureKit.GetData.Tables("DesignLoad").Select("ID>0 and (ID<100 or ID>200)")
             Dim NewRow As DataRow
-            NewRow = StructureKit.GetData.Tables("TempLoad1").Rows.Add()
+            NewRow = StructureKit.GetData.Tables("DesignTempLoad1").Rows.Add()
             NewRow("ID") = CalLoadRow("ID")
             NewRow("Name") = CalLoadRow("Name")
         Next
-        CBOLoad.DataSource = StructureKit.GetData.Tables("TempLoad1")
+        CBOLoad.DataSource = StructureKit.GetData.Tables("DesignTempLoad1")
         CBOLoad.DisplayMember = "NAME"
         CBOLoad.ValueMember = "ID"
         ' Called after ValueMember is set so SelectedValue yields the ID column.

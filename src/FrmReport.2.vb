@@ -97,7 +97,7 @@ Partial Public Class FrmReport
             WRITESETTING_DOCUMENT_ForceCombinationResult()
         End If
         '写入配筋验算
-        If CheckBox7.Checked = True Then
+        If CheckBox9.Checked = True Then
             IChapter += 1
             WRITESETTING_DOCUMENT_SteelBarResult()
         End If

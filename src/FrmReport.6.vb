@@ -349,4 +349,80 @@ Partial Public Class FrmReport
         inset_a_table(SETTING_DOCUMENT, TABLE, 9, I + 1, tablewides, 0, Nothing)
 
     End Sub
+
+    ''' <summary>
+    ''' Writes the internal-force chapter: the plate and beam results of every load combination, then
+    ''' their envelopes for each combination type.
+    ''' </summary>
+    Public Sub WRITESETTING_DOCUMENT_ForceCombinationResult()
+        SETTING_DOCUMENT.NewPage()
+        SETTING_DOCUMENT.SetTextAlign(EsWord.EsWordTextAlign.Center)
+        SETTING_DOCUMENT.SetFont(New Font("宋体", 14, FontStyle.Bold))
+        SETTING_DOCUMENT.WriteLine("第" & IChapter & "章 内力结果")
+        Dim combinationTypes() As String = {"承载能力极限状态持久组合", "承载能力极限状态短暂组合", "承载能力极限状态地震组合", "正常使用极限状态标准组合", "正常使用极限状态准永久组合"}
+        Dim sectionNames() As String = {"板内力组合值", "梁内力组合值", "板内力包络值", "梁内力包络值"}
+        Dim tableNames() As String = {"PlaneForceCombinationResult", "BeamForceCombinationResult", "PlaneForceEnvelopeResult", "BeamForceEnvelopeResult"}
+        For isection As Integer = 1 To 4
+            Dim isPlane As Boolean = (isection Mod 2 = 1)
+            SETTING_DOCUMENT.WriteLine()
+            SETTING_DOCUMENT.SetTextAlign(EsWord.EsWordTextAlign.Left)
+            SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Bold))
+            SETTING_DOCUMENT.WriteLine(IChapter & "." & isection & sectionNames(isection - 1))
+            SETTING_DOCUMENT.WriteLine()
+            SETTING_DOCUMENT.SetTextAlign(EsWord.EsWordTextAlign.Center)
+            SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Regular))
+            SETTING_DOCUMENT.WriteLine("表 " & sectionNames(isection - 1))
+            Dim thetable As DataTable = mydataset.Tables(tableNames(isection - 1))
+            Dim cols As Integer = If(isPlane, 5, 6)
+            ReDim TABLE(thetable.Rows.Count, cols - 1)
+            TABLE(0, 0) = If(isection <= 2, "荷载组合", "组合类型")
+            If isPlane Then
+                TABLE(0, 1) = "位置"
+                TABLE(0, 2) = "M(kNm/m)"
+                TABLE(0, 3) = "Q(kN/m)"
+                TABLE(0, 4) = "应力S(kPa)"
+            Else
+                TABLE(0, 1) = "梁"
+                TABLE(0, 2) = "弯矩MinM(kNm)"
+                TABLE(0, 3) = "弯矩MaxM(kNm)"
+                TABLE(0, 4) = "剪力Q(kN)"
+                TABLE(0, 5) = "位移U(mm)"
+            End If
+            ReDim tablewides(cols - 1)
+            tablewides(0) = 3000
+            tablewides(1) = If(isPlane, 2400, 800)
+            For jcolumn As Integer = 2 To cols - 1
+                tablewides(jcolumn) = 1200
+            Next
+            Dim I As Integer = 0
+            For Each therow As DataRow In thetable.Select("", "CombinationID")
+                Dim combinationID As Integer = therow("CombinationID")
+                Dim combinationName As String
+                If isection <= 2 Then
+                    If Not DesignLoadCombinationNames.ContainsKey(combinationID) Then Continue For
+                    combinationName = DesignLoadCombinationNames(combinationID)
+                ElseIf combinationID >= 1 And combinationID <= 5 Then
+                    combinationName = combinationTypes(combinationID - 1)
+                Else
+                    Continue For
+                End If
+                I += 1
+                TABLE(I, 0) = combinationName
+                If isPlane Then
+                    TABLE(I, 1) = If(PlaneLocationNames.ContainsKey(therow("Location")), PlaneLocationNames(therow("Location")), therow("Location"))
+                    TABLE(I, 2) = therow("M")
+                    TABLE(I, 3) = therow("Q")
+                    TABLE(I, 4) = therow("S")
+                Else
+                    TABLE(I, 1) = therow("BeamID")
+                    TABLE(I, 2) = therow("MinM")
+                    TABLE(I, 3) = therow("MaxM")
+                    TABLE(I, 4) = therow("MaxQ")
+                    TABLE(I, 5) = therow("Maxu")
+                End If
+            Next
+            SETTING_DOCUMENT.SetFont(New Font("宋体", 10, FontStyle.Regular))
+            inset_a_table(SETTING_DOCUMENT, TABLE, cols, I + 1, tablewides, 0, Nothing)
+        Next
+    End Sub
 End Class

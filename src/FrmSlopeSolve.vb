@@ -125,38 +125,38 @@ Public Class FrmSlopeSolve
             Next
         Next
 
-        Dbtable_Node.set_Table("SlopeNode.ID AS [编号],SlopeNode.x AS [坐标x(m)],SlopeNode.y AS [坐标z(m)]", "", "", "SlopeNode.ID", "", mydataset.Tables("SlopeNode"))
+        Dbtable_Node.Table("SlopeNode.ID AS [编号],SlopeNode.x AS [坐标x(m)],SlopeNode.y AS [坐标z(m)]", "", "", "SlopeNode.ID", "") = mydataset.Tables("SlopeNode")
         Dbtable_Node.RowHeadersWidth = 35 * MonitorScale
         Dbtable_Node.ColumnHeadersHeight = 45 * MonitorScale
-        Dbtable_Node.set_ColWidth(0, 20 * MonitorScale)
+        Dbtable_Node.ColWidth(0) = 20 * MonitorScale
 
         ' New area rows start with SoilID 1 so they have a soil to join in the grid.
         mydataset.Tables("SlopeArea").Columns("SoilID").DefaultValue = 1
 
         Dbtable_Area.Database = mydataset
-        Dbtable_Area.set_Table("SlopeArea.ID AS [编号],SoilParameter.Name AS [土层名称],SlopeArea.Area AS [区域点编号]", "SoilParameter", "SoilParameter.ID=SlopeArea.SoilID", "SlopeArea.ID", "", mydataset.Tables("SlopeArea"))
+        Dbtable_Area.Table("SlopeArea.ID AS [编号],SoilParameter.Name AS [土层名称],SlopeArea.Area AS [区域点编号]", "SoilParameter", "SoilParameter.ID=SlopeArea.SoilID", "SlopeArea.ID", "") = mydataset.Tables("SlopeArea")
         Dbtable_Area.RowHeadersWidth = 35 * MonitorScale
         Dbtable_Area.ColumnHeadersHeight = 45 * MonitorScale
-        Dbtable_Area.set_ColWidth(0, 20 * MonitorScale)
-        Dbtable_Area.set_ColWidth(1, 120 * MonitorScale)
-        Dbtable_Area.set_ColWidth(2, 120 * MonitorScale)
+        Dbtable_Area.ColWidth(0) = 20 * MonitorScale
+        Dbtable_Area.ColWidth(1) = 120 * MonitorScale
+        Dbtable_Area.ColWidth(2) = 120 * MonitorScale
 
         Dbtable_GroundLine.Database = mydataset
-        Dbtable_GroundLine.set_Table("SlopeGroundLine.ID AS [编号],SlopeGroundLine.NodeID AS [节点编号]", "", "", "ID", "", mydataset.Tables("SlopeGroundLine"))
+        Dbtable_GroundLine.Table("SlopeGroundLine.ID AS [编号],SlopeGroundLine.NodeID AS [节点编号]", "", "", "ID", "") = mydataset.Tables("SlopeGroundLine")
         Dbtable_GroundLine.RowHeadersWidth = 35 * MonitorScale
         Dbtable_GroundLine.ColumnHeadersHeight = 45 * MonitorScale
-        Dbtable_GroundLine.set_ColWidth(0, 20 * MonitorScale)
+        Dbtable_GroundLine.ColWidth(0) = 20 * MonitorScale
 
         Dbtable_DesignLoadCombination.Database = mydataset
-        Dbtable_DesignLoadCombination.set_Table("SlopeLoadCombination.CombinationID AS [编号],WaterLevel.Name AS [水位],OK1.Name As [是否为地震状况],DesignTempLoad1.Name AS [荷载1],DesignTempLoad2.Name AS [荷载2],DesignTempLoad3.Name AS [荷载3],DesignTempLoad4.Name AS [荷载4]", "OK1,WaterLevel,DesignTempLoad1,DesignTempLoad2,DesignTempLoad3,DesignTempLoad4", "OK1.OK=SlopeLoadCombination.IsSeismic and SlopeLoadCombination.WaterLevel=WaterLevel.ID and SlopeLoadCombination.LoadID1=DesignTempLoad1.ID and SlopeLoadCombination.LoadID2=DesignTempLoad2.ID and SlopeLoadCombination.LoadID3=DesignTempLoad3.ID and SlopeLoadCombination.LoadID4=DesignTempLoad4.ID", "CombinationID", "", mydataset.Tables("SlopeLoadCombination"))
+        Dbtable_DesignLoadCombination.Table("SlopeLoadCombination.CombinationID AS [编号],WaterLevel.Name AS [水位],OK1.Name As [是否为地震状况],DesignTempLoad1.Name AS [荷载1],DesignTempLoad2.Name AS [荷载2],DesignTempLoad3.Name AS [荷载3],DesignTempLoad4.Name AS [荷载4]", "OK1,WaterLevel,DesignTempLoad1,DesignTempLoad2,DesignTempLoad3,DesignTempLoad4", "OK1.OK=SlopeLoadCombination.IsSeismic and SlopeLoadCombination.WaterLevel=WaterLevel.ID and SlopeLoadCombination.LoadID1=DesignTempLoad1.ID and SlopeLoadCombination.LoadID2=DesignTempLoad2.ID and SlopeLoadCombination.LoadID3=DesignTempLoad3.ID and SlopeLoadCombination.LoadID4=DesignTempLoad4.ID", "CombinationID", "") = mydataset.Tables("SlopeLoadCombination")
         Dbtable_DesignLoadCombination.RowHeadersWidth = 15 * MonitorScale
         Dbtable_DesignLoadCombination.ColumnHeadersHeight = 45 * MonitorScale
-        Dbtable_DesignLoadCombination.set_ColWidth(0, 30 * MonitorScale)
-        Dbtable_DesignLoadCombination.set_ColWidth(1, 100 * MonitorScale)
-        Dbtable_DesignLoadCombination.set_ColWidth(2, 100 * MonitorScale)
-        Dbtable_DesignLoadCombination.set_ColWidth(3, 100 * MonitorScale)
-        Dbtable_DesignLoadCombination.set_ColWidth(4, 100 * MonitorScale)
-        Dbtable_DesignLoadCombination.set_ColWidth(5, 100 * MonitorScale)
+        Dbtable_DesignLoadCombination.ColWidth(0) = 30 * MonitorScale
+        Dbtable_DesignLoadCombination.ColWidth(1) = 100 * MonitorScale
+        Dbtable_DesignLoadCombination.ColWidth(2) = 100 * MonitorScale
+        Dbtable_DesignLoadCombination.ColWidth(3) = 100 * MonitorScale
+        Dbtable_DesignLoadCombination.ColWidth(4) = 100 * MonitorScale
+        Dbtable_DesignLoadCombination.ColWidth(5) = 100 * MonitorScale
 
         '显示参数
         txtControPointx.Text = mydataset.Tables("SlopeParameter").Rows(0).Item("ControPointx")
@@ -734,13 +734,13 @@ Public Class FrmSlopeSolve
                 row("y") = node.y
             Next
             '区域
-            For Each area In myparameter.Areas
+            For Each slopeArea In myparameter.Areas
                 row = mydataset.Tables("SlopeArea").Rows.Add()
-                row("ID") = area.ID
-                row("x0") = area.x0
-                row("y0") = area.y0
-                row("SoilID") = area.SoilID
-                row("Area") = area.GetPointString
+                row("ID") = slopeArea.ID
+                row("x0") = slopeArea.x0
+                row("y0") = slopeArea.y0
+                row("SoilID") = slopeArea.SoilID
+                row("Area") = slopeArea.GetPointString
             Next
 
             ' Slope line rows are numbered from 1 in the order of SlopPoints.

@@ -27,8 +27,8 @@ Public Class FrmSolveSet
         Dim WallAnalyseParameter As DataRow = mydataset.Tables("WallAnalyseParameter").Rows(0)
         WallAnalyseParameter("FaceMeshSize") = Val(TxtFaceMeshSize.Text)
         WallAnalyseParameter("PassiveSoilPressureReduceCoeff") = Val(TXTPassiveSoilPressureReduceCoeff.Text)
-        StructureData.DataSetIsChanged = True
-        StructureData.BackupData()
+        StructureKit.StructureData.DataSetIsChanged = True
+        StructureKit.StructureData.BackupData()
     End Sub
 
     Private Sub FrmSolveSet_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -133,6 +133,7 @@ Public Class FrmSolveSet
         ListBox3.Items.Clear()
         Me.savedata()
         Dim myfrm = New FrmSlopeSolve()
+        myfrm.Mainformshow = Mainformshow
         myfrm.ShowDialog()
     End Sub
 

@@ -2,7 +2,7 @@ Option Explicit On
 Partial Public Class FrmSteelBarSet
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmSteelBarSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmSteelBarSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Dataini()
     End Sub
     ''' <summary>

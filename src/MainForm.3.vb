@@ -323,7 +323,7 @@ Partial Public Class MainForm
         Trees.Add(New TreeNodeform("R3.2", "抗倾抗滑稳定结果", 10, 10, False, Type.GetType(aProjectName & ".FrmStructureStableResult"), 3, -1))
         Trees.Add(New TreeNodeform("R3.3", "地基承载力验算结果", 11, 11, False, Type.GetType(aProjectName & ".FrmFoundationResult"), 3, -1))
         Trees.Add(New TreeNodeform("R3.4", "整体稳定结果", 8, 8, False, Type.GetType(aProjectName & ".FrmSlopeStableResult"), 3, -1))
-        Trees.Add(New TreeNodeform("R3.5", "沉降结果", 12, 12, False, Type.GetType(aProjectName & ".FrmSlopeStableResult"), 3, -1))
+        Trees.Add(New TreeNodeform("R3.5", "沉降结果", 12, 12, False, Type.GetType(aProjectName & ".FrmSeidiment"), 3, -1))
         Trees.Add(New TreeNodeform("R3.6", "效应组合值结果", 9, 9, False, Type.GetType(aProjectName & ".FrmForceCombinationResult"), 3, -1))
         Trees.Add(New TreeNodeform("R3.7", "效应包络值结果", 9, 9, False, Type.GetType(aProjectName & ".FrmForceEnvelopeResult"), 3, -1))
         Trees.Add(New TreeNodeform("R3.8", "配筋结果", 6, 6, False, Type.GetType(aProjectName & ".FrmSteelBarResult"), 3, -1))
@@ -461,7 +461,7 @@ Partial Public Class MainForm
 
                 StructureKit.StructureLoadAndResult.Current_Combination_ID = aRow("CombinationID")
                 StructureKit.StructureLoadAndResult.ViewLabel.ShowLabel()
-                StructureKit.StructureLoadAndResult.ViewLabel.Labels(0).Text = aRow("Loads") & "(组合值)"
+                StructureKit.StructureLoadAndResult.ViewLabel.Labels(0).Text = aRow("LoadNames") & "(组合值)"
                 StructureKit.StructureLoadAndResult.ViewLabel.Labels(0).Refresh()
                 StructureKit.GetWindow.ViewSet.ViewSwitch = GetSwitch()
                 Exit Sub

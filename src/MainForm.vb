@@ -43,10 +43,9 @@ Partial Public Class MainForm
 
 
     ''' <summary>
-    ''' MenuFileList is Nothing until an array is assigned to it. Indexing it or reading its Length
-    ''' before then throws NullReferenceException.
+    ''' MenuFileList holds the recent-file items in slots 1 to 6; slot 0 is never used.
     ''' </summary>
-    Private MenuFileList() As ToolStripMenuItem
+    Private MenuFileList(6) As ToolStripMenuItem
     ''' <summary>
     ''' Combination_Name is also Nothing until assigned, so check it before reading its length or
     ''' its items.

@@ -21,7 +21,7 @@ Class SolpeSolve
         With SolveParameter.BaseParameter
             .IsSoilSolidifying = False '是否考虑固结土
             .SlopeCode = Easy.Slope.EsSLSlopeCode.爆破土石方工程技术规范  '规范号
-            .ImportancyCoeff = CommonRow.Item("StructureImportanceCoeffcient") '重要性系数
+            .ImportancyCoeff = CommonRow.Item("StructureImportanceCoeffcient1") '重要性系数
             ' Method 0 selects the polyline slice method, 1 the circular one, and any other value
             ' the composite one.
             .SolveMethod = IIf(mydataset.Tables("SlopeParameter").Rows(0)("Method") = 0, Easy.Slope.EsSLSolveMethod.折线条分法, IIf(mydataset.Tables("SlopeParameter").Rows(0)("Method") = 1, Easy.Slope.EsSLSolveMethod.圆弧条分法, Easy.Slope.EsSLSolveMethod.复合条分法))

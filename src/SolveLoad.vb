@@ -285,7 +285,6 @@ Friend Class SolveLoad
                     row = UPconcentrateLoadTable.Rows.Add
                     row("ID") = lresult.LoadID
                     row("x") = Math.Round(forceinfo.x, 2)
-                    row("y") = Math.Round(forceinfo.y, 2)
 
                     row("fx") = Math.Round(forceinfo.Fx, 2)
                     row("fy") = Math.Round(forceinfo.Fy, 2)

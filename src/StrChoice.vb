@@ -172,6 +172,65 @@ Public Class BasePropertyDescriptor
         Return Me.baseDescriptor.ShouldSerializeValue(component)
     End Function
 End Class
+''' <summary>
+''' Shows the object's properties through BasePropertyDescriptor, so the grid uses the
+''' CustomDisplayName texts.
+''' </summary>
+Public Class CustomDisplayNameBaseObject
+    Implements ICustomTypeDescriptor
+
+    Public Function GetProperties(attributes() As Attribute) As PropertyDescriptorCollection Implements ICustomTypeDescriptor.GetProperties
+        Dim wrapped As New PropertyDescriptorCollection(Nothing)
+        For Each pd As PropertyDescriptor In TypeDescriptor.GetProperties(Me, attributes, True)
+            wrapped.Add(New BasePropertyDescriptor(pd))
+        Next
+        Return wrapped
+    End Function
+
+    Public Function GetProperties() As PropertyDescriptorCollection Implements ICustomTypeDescriptor.GetProperties
+        Return GetProperties(Nothing)
+    End Function
+
+    Public Function GetAttributes() As AttributeCollection Implements ICustomTypeDescriptor.GetAttributes
+        Return TypeDescriptor.GetAttributes(Me, True)
+    End Function
+
+    Public Function GetClassName() As String Implements ICustomTypeDescriptor.GetClassName
+        Return TypeDescriptor.GetClassName(Me, True)
+    End Function
+
+    Public Function GetComponentName() As String Implements ICustomTypeDescriptor.GetComponentName
+        Return TypeDescriptor.GetComponentName(Me, True)
+    End Function
+
+    Public Function GetConverter() As TypeConverter Implements ICustomTypeDescriptor.GetConverter
+        Return TypeDescriptor.GetConverter(Me, True)
+    End Function
+
+    Public Function GetDefaultEvent() As EventDescriptor Implements ICustomTypeDescriptor.GetDefaultEvent
+        Return TypeDescriptor.GetDefaultEvent(Me, True)
+    End Function
+
+    Public Function GetDefaultProperty() As PropertyDescriptor Implements ICustomTypeDescriptor.GetDefaultProperty
+        Return TypeDescriptor.GetDefaultProperty(Me, True)
+    End Function
+
+    Public Function GetEditor(editorBaseType As Type) As Object Implements ICustomTypeDescriptor.GetEditor
+        Return TypeDescriptor.GetEditor(Me, editorBaseType, True)
+    End Function
+
+    Public Function GetEvents(attributes() As Attribute) As EventDescriptorCollection Implements ICustomTypeDescriptor.GetEvents
+        Return TypeDescriptor.GetEvents(Me, attributes, True)
+    End Function
+
+    Public Function GetEvents() As EventDescriptorCollection Implements ICustomTypeDescriptor.GetEvents
+        Return TypeDescriptor.GetEvents(Me, True)
+    End Function
+
+    Public Function GetPropertyOwner(pd As PropertyDescriptor) As Object Implements ICustomTypeDescriptor.GetPropertyOwner
+        Return Me
+    End Function
+End Class
 Public Class NTPropertyList
     Inherits CustomDisplayNameBaseObject
 

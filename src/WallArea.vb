@@ -503,9 +503,9 @@ Public Class WallArea
         B1 = dr("B1")
         B2 = dr("B2")
         B3 = dr("B3")
-        B4 = dr("B4")
-        B5 = dr("B5")
-        B6 = dr("B6")
+        B4 = dr("H1")
+        B5 = dr("H2")
+        B6 = dr("H3")
         Dim frictionCoeffcient As Double = dr("FrictionCoeff")
         Dim tmpWall As New EasyTool.RetainingWallStructure.EsTLBreastWall(BreastWallType, WallMaterial, frictionCoeffcient, StructureLength, B1, B2, B3, B4, B5, B6)
         Return tmpWall
@@ -562,9 +562,8 @@ Public Class WallArea
         ' This replaces the FillSoilUpLevel set above, so the layers below are cut at
         ' StructureBackUpLevel.
         oWallBack.UpLevel = dr("StructureBackUpLevel")
-        ' dr is now the WallCommon row. Layers are built from UnderWallSoilLayer only when its
-        ' FillSoilID is 0.
-        If dr("FillSoilID") = 0 Then
+        ' Layers are built from UnderWallSoilLayer only when the FillSoil row's FillSoilID is 0.
+        If mydataset.Tables("FillSoil").Rows(0)("FillSoilID") = 0 Then
             '由土层土层
             Dim tmpSoilLayers As List(Of EasyTool.EsTLSoilLayer) = oWallBack.SoilLayers
             oWallBack.InputSoilLayer = True
