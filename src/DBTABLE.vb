@@ -1010,7 +1010,7 @@ Public Class DBTABLE
         col = DataGridView1.Columns.Count
         For i = MinCol To MaxCol
             PrintColsArray(i) = -1
-            For j = 1 To col
+            For j = 0 To col - 1
                 Dim CurrentColumn As DataGridViewColumn = DataGridView1.Columns(j)
                 If CurrentColumn.Visible And CurrentColumn.DisplayIndex = i Then
                     PrintColsArray(i) = j
@@ -1097,9 +1097,12 @@ Public Class DBTABLE
             MsgBox("请选择开始粘贴的位置")
             Exit Sub
         End If
-        DataGridView1.Rows(DataGridView1.CurrentRow.Index).Selected = True
+        ' .NET ignores a row's Selected in CellSelect mode; Mono would select the whole row.
+        If DataGridView1.SelectionMode <> DataGridViewSelectionMode.CellSelect Then DataGridView1.Rows(DataGridView1.CurrentRow.Index).Selected = True
 
-        RowStr = Split(Clipboard.GetDataObject.GetData(DataFormats.Text), vbCr)
+        ' UnicodeText, since Text is converted through the ANSI code page, which turns the Chinese
+        ' lookup names into "?" outside a Chinese Windows.
+        RowStr = Split(Clipboard.GetDataObject.GetData(DataFormats.UnicodeText), vbCr)
         ' Text ending in CR LF leaves a last piece holding only the LF, and that piece is not
         ' counted as a row. For example, "a<tab>b<CR>c<tab>d" gives u = 2 and c = 2.
         If RowStr(UBound(RowStr)) <> Chr(10) Then
@@ -1200,10 +1203,11 @@ Public Class DBTABLE
 
         Dim i As Integer
 
-        ' Removes rows from the bottom up so the indexes still to be removed stay valid.
+        ' Removes rows from the bottom up so the indexes still to be removed stay valid. The rows
+        ' are deleted from the table, since Mono's grid only drops its own row.
         For i = MaxROW To MinROW Step -1
 
-            DataGridView1.Rows.Remove(DataGridView1.Rows(i))
+            tempRows(i).Delete()
         Next i
         Changerows()
     End Sub
@@ -1273,9 +1277,8 @@ Public Class DBTABLE
     End Sub
     ''' <summary>
     ''' Writes a pasted block into M_SourceTable, starting at grid row row0 and TITLES row col0.
-    ''' matrix is 1-based and holds n rows by m columns. The row offset assumes the rows matching
-    ''' m_RowFilter are the last rows of the table. With 10 rows in the table, 4 matching and row0 =
-    ''' 1, the first pasted row goes to table row 1 + 10 - 4 = 7.
+    ''' matrix is 1-based and holds n rows by m columns. Grid row r is row r of M_SourceTable.Select
+    ''' with m_RowFilter and m_Sort, as in Button2_Click.
     ''' </summary>
     Private Sub Copymatrix(ByVal matrix(,) As String, ByVal row0 As Integer, ByVal col0 As Integer, ByVal n As Integer, ByVal m As Integer)
         On Error Resume Next
@@ -1285,12 +1288,12 @@ Public Class DBTABLE
         Dim ColIndex As Integer
 
         Dim dt2 As DataTable
-        Dim NewRowsCount As Integer
+        Dim ViewRows() As DataRow
         Dim FieldName As String
         dt2 = M_SourceTable
-        NewRowsCount = dt2.Select(m_RowFilter).Length
+        ViewRows = dt2.Select(m_RowFilter, m_Sort)
         For i = 1 To n
-            RowIndex = row0 + dt2.Rows.Count - NewRowsCount + i - 1
+            RowIndex = dt2.Rows.IndexOf(ViewRows.ElementAtOrDefault(row0 + i - 1))
             For j = 1 To m
                 ColIndex = col0 + j - 1
                 FieldName = TITLES(ColIndex, 1)

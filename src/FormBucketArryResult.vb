@@ -70,7 +70,6 @@ Public Class FormBucketArryResult
         Me.Close()
     End Sub
     Public Sub SaveData()
-        Table_Bucket.SaveChange()
         ' HasChanges covers the whole dataset, but only BucketArrayResult edits are rolled back on
         ' No or on overlap.
         If mydataset.HasChanges = True Then

@@ -184,8 +184,8 @@ Partial Public Class FormBucketInput
                 NewRowCohesion("ID") = 0
             Else
                 ' IDs run contiguously from 0, so max(ID)+1 places the new type after the last
-                ' one.
-                NewRowCohesion("ID") = StructureKit.GetData.Tables("CohesionBucket").Compute("max(ID)", "") + 1
+                ' one; the standard bucket (ID 10000) is not a listed type.
+                NewRowCohesion("ID") = StructureKit.GetData.Tables("CohesionBucket").Compute("max(ID)", "ID<10000") + 1
             End If
             NewRowCohesion("Name") = TXTCohesionBucketName.Text
             NewRowCohesion("BuckeTcastInSituH") = Val(TXT_XJH2.Text)
@@ -213,10 +213,9 @@ Partial Public Class FormBucketInput
         If CheckedList_ZJT.SelectedItems.Count = 0 Then
             MsgBox("未勾选任何选项！")
         Else
-            ' The row is picked by its position in the table, not by ID, so the table's row order
-            ' must match the list order.
+            ' IDs equal list positions, which SortID keeps after every change.
             Dim RowCohesion As DataRow _
-                       = StructureKit.GetData.Tables("CohesionBucket").Rows(CheckedList_ZJT.SelectedIndex)
+                       = StructureKit.GetData.Tables("CohesionBucket").Select("ID=" & CheckedList_ZJT.SelectedIndex)(0)
             RowCohesion("Name") = TXTCohesionBucketName.Text
             RowCohesion("BuckeTcastInSituH") = Val(TXT_XJH2.Text)
             RowCohesion("BucketPrefabricatedH") = Val(TXT_YZH1.Text)
@@ -253,12 +252,12 @@ Partial Public Class FormBucketInput
         End If
     End Sub
     ''' <summary>
-    ''' Renumbers IDs 0..n-1 in their existing order, closing gaps left by deletes. Delete and
-    ''' selection depend on ID equalling list position.
+    ''' Renumbers the listed IDs (below 10000) 0..n-1 in their existing order, closing gaps left by
+    ''' deletes. Delete and selection depend on ID equalling list position.
     ''' </summary>
     Sub SortID()
         Dim i As Integer
-        Dim RowsCohesion As DataRow() = StructureKit.GetData.Tables("CohesionBucket").Select("", "ID")
+        Dim RowsCohesion As DataRow() = StructureKit.GetData.Tables("CohesionBucket").Select("ID<10000", "ID")
         For i = 0 To RowsCohesion.Length - 1
             RowsCohesion(i).Item("ID") = i
         Next

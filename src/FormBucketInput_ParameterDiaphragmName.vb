@@ -105,8 +105,8 @@ Partial Public Class FormBucketInput
         dr.Item("ArcedgeChamferingD1") = Val(TXTArcedgeChamferingDx1.Text)
         dr.Item("ArcedgeChamferingD2") = Val(TXTArcedgeChamferingDx2.Text)
 
-        dr.Item("ArcedgeChamferingAngle1") = Val(TXTArcedgeChamferingAngle2.Text)
-        dr.Item("ArcedgeChamferingAngle2") = Val(TXTArcedgeChamferingAngle1.Text)
+        dr.Item("ArcedgeChamferingAngle1") = Val(TXTArcedgeChamferingAngle1.Text)
+        dr.Item("ArcedgeChamferingAngle2") = Val(TXTArcedgeChamferingAngle2.Text)
     End Sub
 
     Sub Save3()

@@ -301,7 +301,7 @@ Partial Public Class FrmReport
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
         ' Images are read from the image folder beside the executing assembly. Image.FromFile
         ' throws FileNotFoundException when a file is missing.
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\防波堤.png"), 450, 265)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "防波堤.png")), 450, 265)
         SETTING_DOCUMENT.WriteLine("")
 
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignLeft)
@@ -336,7 +336,7 @@ Partial Public Class FrmReport
         inset_a_table(SETTING_DOCUMENT, TABLE, 7, 2, tablewides)
         SETTING_DOCUMENT.WriteLine("")
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\结构断面.png"), 450, 218)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "结构断面.png")), 450, 218)
         SETTING_DOCUMENT.WriteLine("")
 
         '下桶
@@ -388,7 +388,7 @@ Partial Public Class FrmReport
 
         SETTING_DOCUMENT.WriteLine("")
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\下桶.png"), 450, 218)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "下桶.png")), 450, 218)
         SETTING_DOCUMENT.WriteLine("")
         ReDim TABLE(1, 7)
         ReDim tablewides(7)
@@ -417,7 +417,7 @@ Partial Public Class FrmReport
 
         SETTING_DOCUMENT.WriteLine("")
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\上桶.png"), 450, 218)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "上桶.png")), 450, 218)
         SETTING_DOCUMENT.WriteLine("")
 
         ReDim TABLE(1, 8)
@@ -448,7 +448,7 @@ Partial Public Class FrmReport
 
         SETTING_DOCUMENT.WriteLine("")
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\梁.png"), 100, 102)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "梁.png")), 100, 102)
         SETTING_DOCUMENT.WriteLine("")
 
         ReDim TABLE(1, 4)
@@ -494,7 +494,7 @@ Partial Public Class FrmReport
         SETTING_DOCUMENT.WriteLine("")
 
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\堵缝整体.png"), 450, 113)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "堵缝整体.png")), 450, 113)
         SETTING_DOCUMENT.WriteLine("")
         ReDim TABLE(3, 11)
         ReDim tablewides(11)
@@ -562,12 +562,12 @@ Partial Public Class FrmReport
         ' AisleOrWavesPlate, or this throws.
         Dim drAisleOrWavesPlate As DataRow = EasyDB.StructureKit.GetData().Tables("AisleOrWavesPlate").Select("ID=" & drBucket("AisleOrWavesPlateType"))(0)
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\走道板.png"), 450, 149)
+        SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "走道板.png")), 450, 149)
         SETTING_DOCUMENT.WriteLine("")
 
         ReDim TABLE(1, 5)
         ReDim tablewides(5)
-        For i = 0 To 4
+        For i = 0 To 5
             tablewides(i) = 800
         Next
         TABLE(0, 0) = "B(m)"
@@ -591,7 +591,7 @@ Partial Public Class FrmReport
         If drBucket("IsUpBucket") = True Then
             Dim drCohesionBucket As DataRow = EasyDB.StructureKit.GetData().Tables("CohesionBucket").Select("ID=" & drBucket("CohesionBucketType"))(0)
             SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
-            SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(currentDir & "\image\衔接桶.png"), 450, 149)
+            SETTING_DOCUMENT.PutImage(Drawing.Image.FromFile(IO.Path.Combine(currentDir, "image", "衔接桶.png")), 450, 149)
             SETTING_DOCUMENT.WriteLine("")
             ReDim TABLE(1, 12)
             ReDim tablewides(12)

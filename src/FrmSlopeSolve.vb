@@ -680,7 +680,7 @@ Public Class FrmSlopeSolve
         Dim str As String
         Dim myrow As DataRow, mymaterialrow As DataRow
         Dim LoadNames() As String = {"极端高水位", "设计高水位", "设计低水位", "极端低水位"}
-        For Each myrow In mydataset.Tables("SlopeLoadCombination").Select("", "id")
+        For Each myrow In mydataset.Tables("SlopeLoadCombination").Select("", "CombinationID")
             str = ""
             For i = 1 To 4
                 If myrow("LoadID" & i) <> 0 Then

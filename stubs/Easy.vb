@@ -5,7 +5,7 @@ Imports System.Globalization
 
 Namespace Easy
 
-    ''' <summary>Shared message hub: raises ReportMessage with the text and type it is handed.</summary>
+    ''' <summary>Shared message hub: raises ReportMessage, ReportProgress and ReportSubProgress with what it is handed.</summary>
     Public Class EsMessageReporter
         Public Shared Event ReportMessage(Message As String, MessageType As EsMessageType)
         Public Shared Event ReportProgress(progress As Integer)
@@ -13,6 +13,13 @@ Namespace Easy
         ''' <summary>MessageType is an Integer so that callers may pass 4 or an EasyConst.MessageType value.</summary>
         Public Shared Sub ReportMessageFunction(Message As String, Optional MessageType As Integer = EsMessageType.Notice)
             RaiseEvent ReportMessage(Message, CType(MessageType, EsMessageType))
+        End Sub
+        ''' <summary>For the stand-in engines of this library (the program never reports progress itself).</summary>
+        Friend Shared Sub ReportProgressFunction(Progress As Integer)
+            RaiseEvent ReportProgress(Progress)
+        End Sub
+        Friend Shared Sub ReportSubProgressFunction(Progress As Integer)
+            RaiseEvent ReportSubProgress(Progress)
         End Sub
     End Class
 

@@ -639,7 +639,8 @@ Namespace Easy.EasyTool
     Public NotInheritable Class EsTLWallSolver
         ''' <summary>
         ''' Appends one result per load case handed in (water levels, wave, ground and mooring loads, by their
-        ''' IDs, each ID once), with zero forces under every wall AreaID (at least key 1) and empty lists.
+        ''' IDs, each ID once), with zero forces under every wall AreaID (at least key 1) and empty lists; a water
+        ''' level's case (its self weight) gets one zero self-weight entry.
         ''' </summary>
         Public Shared Sub ComputeLoad(Parameter As EsTLWallSolveParameter, Wall As RetainingWallStructure.EsTLWallParamter, Loads As EsTLLoadOnWall, Results As List(Of EsTLWallLoadResult))
             Dim ids = Loads.WaterLevels.Select(Function(w) w.ID).Concat(Loads.WaveLoads.Select(Function(w) w.ID)).Concat(Loads.GroundLoads.Select(Function(g) g.LoadID)).Concat(Loads.MooringLoads.Select(Function(m) m.LoadID))
@@ -651,6 +652,7 @@ Namespace Easy.EasyTool
                     r.FrontOverturnWithAllSoilForceList(a) = New EsTLWallOverturnForce : r.BackOverturnWithAllSoilForceList(a) = New EsTLWallOverturnForce
                     r.SlideForceList(a) = New EsTLWallSlideForce
                 Next
+                If Loads.WaterLevels.Exists(Function(w) w.ID = id) Then r.SelfWeightForces.Add(New EsTLSelfWeightForce_)
                 Results.Add(r)
             Next
         End Sub

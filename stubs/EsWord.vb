@@ -30,7 +30,7 @@ Namespace Easy.EsWord
         Private ReadOnly mFonts As New List(Of String)
         Private ReadOnly mColors As New List(Of Color)
         Private mFont As Integer, mSize As Integer = 21, mBold As Boolean, mItalic As Boolean, mColor As Integer
-        Private mAlign As EsWordTextAlign
+        Private mAlign As EsWordTextAlign, mAfterTable As Boolean
 
         Public Sub New(format As EsWordDocumentFormat)
             mCurrent = mBody
@@ -49,14 +49,16 @@ Namespace Easy.EsWord
         End Sub
         ''' <summary>Writes text in the current font and colour; a vbCr (or vbCrLf) in the text ends the paragraph.</summary>
         Public Sub Write(text As String)
+            mAfterTable = False
             mCurrent.Append("{").Append(CharFormat(mFont, mSize, mBold, mItalic, mColor)).Append(" ").Append(Encode(text, "\par ")).Append("}")
         End Sub
         Public Sub WriteLine(Optional text As String = "")
             Write(text)
             mCurrent.Append("\par").Append(vbCrLf)
         End Sub
+        ''' <summary>LibreOffice drops a \page that directly follows a table, so an empty paragraph is put between.</summary>
         Public Sub NewPage()
-            mCurrent.Append("\page").Append(vbCrLf)
+            mCurrent.Append(If(mAfterTable, "\par\page", "\page")).Append(vbCrLf)
         End Sub
         Public Sub HeaderStart()
             mCurrent = mHeader
@@ -117,6 +119,7 @@ Namespace Easy.EsWord
         ''' <summary>After a table the paragraph state is reset and the current alignment applied again.</summary>
         Friend Sub EndTable()
             mCurrent.Append("\pard").Append(AlignWord(mAlign)).Append(vbCrLf)
+            mAfterTable = True
         End Sub
         Friend Function FontIndex(name As String) As Integer
             If Not mFonts.Contains(name) Then mFonts.Add(name)

@@ -22,6 +22,7 @@ Namespace EasyFiniteElement.EasyStructure
             StructureData = New EasyStructureData(Data)
             StructureSolver = New EsStructureSolver(Data)
             StructureLoadAndResult = New Easy.View.EsStructureLoadAndResult(Data, Window)
+            ApplyViewSettings()
         End Sub
 
         ''' <summary>The one live DataSet (the same instance for the kit's whole life).</summary>
@@ -97,8 +98,19 @@ Namespace EasyFiniteElement.EasyStructure
             KeepRow("ShowSetFont")
             Window.Invalidate()
         End Sub
-        ''' <summary>Applies the ShowScale row to the view's scales.</summary>
+        ''' <summary>Keeps the view's scales (as the scale sliders set them) in the ShowScale row.</summary>
         Public Sub SetViewScale()
+            Dim r = Data.Tables("ShowScale").Rows(0)
+            Dim s = Window.ViewSet.ViewScale
+            r("CoordinateScale") = s.CoordinateScale
+            r("NodeSupportScale") = s.NodeSupportScale
+            r("FoundationScale") = s.ElasticFoundationScale
+            r("LoadScale") = s.LoadScale
+            r("ResultScale") = s.ResultScale
+            r("LocalCoordinateScale") = s.LocalCoordinateScale
+        End Sub
+        ''' <summary>Applies the ShowScale row to the view's scales.</summary>
+        Private Sub ApplyViewScale()
             Dim r = Data.Tables("ShowScale").Rows(0)
             Dim s = Window.ViewSet.ViewScale
             s.CoordinateScale = r("CoordinateScale")
@@ -114,7 +126,7 @@ Namespace EasyFiniteElement.EasyStructure
         Private Sub ApplyViewSettings()
             SetColor()
             SetFont()
-            SetViewScale()
+            ApplyViewScale()
             Window.ViewSet.GridOn = Data.Tables("ShowSet").Rows(0)("GridOn")
         End Sub
         Private Sub KeepRow(TableName As String)

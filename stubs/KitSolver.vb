@@ -1,6 +1,7 @@
 ' Stand-in (kind B, plain stand-in for the finite-element solver and the Robot export): Solve does no mechanics; it
 ' writes zero-valued result rows shaped by the model it is handed (one per face node or beam and load case,
-' combination or combination type and step), so that the program's readers run.
+' combination or combination type and step), so that the program's readers run, and reports its progress through
+' EsMessageReporter.
 Namespace EasyFiniteElement.EasyStructure
 
     Public Class EsStructureSolver
@@ -12,7 +13,8 @@ Namespace EasyFiniteElement.EasyStructure
 
         ''' <summary>Rewrites ResultOfFace/ResultOfBeam (per Load row) when standard values are solved, and the
         ''' _Combination (per LoadCombination row) and _CombinationEnvelope (per combination type and step) tables when
-        ''' combination values are solved. Every value is 0.</summary>
+        ''' combination values are solved. Every value is 0. Progress goes to EsMessageReporter: the main bar per table
+        ''' written, the sub bar per case within it.</summary>
         Public Sub Solve()
             Dim FaceNodes As New List(Of Object())
             For Each r As DataRow In Data.Tables("Face").Rows
@@ -21,10 +23,11 @@ Namespace EasyFiniteElement.EasyStructure
                 Next
             Next
             Dim Beams = Data.Tables("Beam").Rows.Cast(Of DataRow)().Select(Function(r) New Object() {r("ID")}).ToList()
+            Dim Jobs As New List(Of Tuple(Of String, List(Of Object()), List(Of Object())))
             If EsStructureSolverParameter.SolveStandardValue Then
                 Dim Loads = Data.Tables("Load").Rows.Cast(Of DataRow)().Select(Function(r) New Object() {r("ID")}).ToList()
-                Write("ResultOfFace", Loads, FaceNodes)
-                Write("ResultOfBeam", Loads, Beams)
+                Jobs.Add(Tuple.Create("ResultOfFace", Loads, FaceNodes))
+                Jobs.Add(Tuple.Create("ResultOfBeam", Loads, Beams))
             End If
             If EsStructureSolverParameter.SolveCombinationValue Then
                 Dim Combinations = Data.Tables("LoadCombination").Rows.Cast(Of DataRow)()
@@ -32,11 +35,15 @@ Namespace EasyFiniteElement.EasyStructure
                 Dim Envelopes = Combinations.Where(Function(r) CInt(r("CombinationType")) > 0).
                     Select(Function(r) Tuple.Create(CInt(r("CombinationType")), CInt(r("Step")))).Distinct().
                     Select(Function(t) New Object() {t.Item1, t.Item2}).ToList()
-                Write("ResultOfFace_Combination", IDs, FaceNodes)
-                Write("ResultOfBeam_Combination", IDs, Beams)
-                Write("ResultOfFace_CombinationEnvelope", Envelopes, FaceNodes)
-                Write("ResultOfBeam_CombinationEnvelope", Envelopes, Beams)
+                Jobs.Add(Tuple.Create("ResultOfFace_Combination", IDs, FaceNodes))
+                Jobs.Add(Tuple.Create("ResultOfBeam_Combination", IDs, Beams))
+                Jobs.Add(Tuple.Create("ResultOfFace_CombinationEnvelope", Envelopes, FaceNodes))
+                Jobs.Add(Tuple.Create("ResultOfBeam_CombinationEnvelope", Envelopes, Beams))
             End If
+            For i = 0 To Jobs.Count - 1
+                Write(Jobs(i).Item1, Jobs(i).Item2, Jobs(i).Item3)
+                Easy.EsMessageReporter.ReportProgressFunction((i + 1) * 100 \ Jobs.Count)
+            Next
         End Sub
 
         ''' <summary>Refills the table with one row per case and element: the case's keys, then the element's keys; the
@@ -45,10 +52,11 @@ Namespace EasyFiniteElement.EasyStructure
             Dim t = Data.Tables(TableName)
             t.Clear()
             t.BeginLoadData()
-            For Each c In Cases
+            For i = 0 To Cases.Count - 1
                 For Each e In Elements
-                    t.Rows.Add(c.Concat(e).ToArray())
+                    t.Rows.Add(Cases(i).Concat(e).ToArray())
                 Next
+                Easy.EsMessageReporter.ReportSubProgressFunction((i + 1) * 100 \ Cases.Count)
             Next
             t.EndLoadData()
         End Sub

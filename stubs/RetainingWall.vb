@@ -227,8 +227,9 @@ Namespace Easy.EasyTool.RetainingWallStructure
         ''' <summary>
         ''' Shell model from the dimensions. AreaIDs follow the face-section IDs of src/Compute.vb: 1 lower side walls,
         ''' 2 divide planes at x = const, 3 divide planes at y = const, 4 lower floor, 7 upper bucket walls,
-        ''' 12 wave board. Divide beams become beams under the floor. Edges at the bucket foot get support 10 and
-        ''' release 1 (the bottom support and release that src/ defines); edges shared by plates get LineProperty 100.
+        ''' 12 wave board. Divide beams become beams under the floor, each its own group numbered 1.. in the order handed
+        ''' (x-direction first), as src/ numbers the beam groups. Edges at the bucket foot get support 10 and release 1
+        ''' (the bottom support and release that src/ defines); edges shared by plates get LineProperty 100.
         ''' </summary>
         Public Function GetPlane() As EsTLPlaneStructure Implements EsTLWithPlaneStructure.GetPlane
             Dim ps As New EsTLPlaneStructure With {.Material = If(Material, New EsTLMaterial)}
@@ -255,10 +256,10 @@ Namespace Easy.EasyTool.RetainingWallStructure
             End If
             If WaveBreakBoardHeight > 0 AndAlso dt > 0 Then ps.AddPlate(12, "挡浪板", WaveBreakBoardB, P(-dt, -dt, top), P(-dt, dt, top), P(-dt, dt, top + WaveBreakBoardHeight), P(-dt, -dt, top + WaveBreakBoardHeight))
             For Each v In XDirectionDivideBeams.Where(Function(y) Math.Abs(y) < b2)
-                ps.AddBeam(1, -l2, v, f, l2, v, f)
+                ps.AddBeam(ps.Beams.Count + 1, -l2, v, f, l2, v, f)
             Next
             For Each v In YDirectionDivideBeams.Where(Function(x) Math.Abs(x) < l2)
-                ps.AddBeam(2, v, -b2, f, v, b2, f)
+                ps.AddBeam(ps.Beams.Count + 1, v, -b2, f, v, b2, f)
             Next
             For Each e In ps.Bounds.Where(Function(b) Math.Abs(b.P1.z - bot) < 0.000001 AndAlso Math.Abs(b.P2.z - bot) < 0.000001)
                 e.SupportID = 10 : e.ReleaseID = 1

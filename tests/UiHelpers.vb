@@ -5,6 +5,16 @@ Imports System.Reflection
 ''' message boxes that the program raises.
 ''' </summary>
 Public Module UiHelpers
+    ''' <summary>The program's start: CreateNew, then the main form's load, with no backup left by an earlier run.</summary>
+    Public Function StartMainForm() As MainForm
+        Dim temp = Path.Combine(Application.StartupPath, "temp")
+        If Directory.Exists(temp) Then Directory.Delete(temp, True)
+        EasyDB.CreateNew()
+        Dim main As New MainForm
+        main.Show()
+        Return main
+    End Function
+
     Public Function Find(Of T As Control)(root As Control, name As String) As T
         Return CType(root.Controls.Find(name, True)(0), T)
     End Function

@@ -1,0 +1,67 @@
+Public Class ProjectFileTests
+    Private Shared Function RowCounts(ds As DataSet) As Dictionary(Of String, Integer)
+        Return ds.Tables.Cast(Of DataTable)().ToDictionary(Function(t) t.TableName, Function(t) t.Rows.Count)
+    End Function
+
+    <Fact>
+    Public Sub SaveNewAndOpenKeepAChangedValueAndEveryTable()
+        Dim file = Path.Combine(Path.GetTempPath(), "roundtrip.YTFBD")
+        Using main = StartMainForm()
+            Dim ds = EasyDB.StructureKit.GetData()
+            ds.Tables("WallCommon").Rows(0)("WaterWeight") = 10.25
+            Dim saved = RowCounts(ds)
+            If IO.File.Exists(file) Then IO.File.Delete(file)
+            main.SaveFile(file)
+            Assert.Equal("示例桶式基础防波堤BIM设计软件 V1.0[" & file & "]", main.Text)
+
+            Answering(DialogResult.No, Sub() main.NewFile())
+            Assert.NotEqual(10.25, CDbl(ds.Tables("WallCommon").Rows(0)("WaterWeight")))
+
+            main.OpenFile(file)
+            Assert.Same(ds, EasyDB.StructureKit.GetData())
+            Assert.Equal(10.25, CDbl(ds.Tables("WallCommon").Rows(0)("WaterWeight")))
+            Assert.Equal(saved, RowCounts(ds))
+            Assert.Equal(file, EasyDB.StructureKit.StructureData.FileName)
+
+            Answering(DialogResult.No, Sub() main.NewFile())
+            Assert.Equal(saved.Keys.OrderBy(Function(k) k), RowCounts(ds).Keys.OrderBy(Function(k) k))
+            Assert.NotEmpty(ds.Tables("DesignLoad").Rows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedProjectsAreListedUnderTheFileMenuAfterARestart()
+        Dim list = Path.Combine(Application.StartupPath, "FileList.log")
+        If IO.File.Exists(list) Then IO.File.Delete(list)
+        Dim a = Path.Combine(Path.GetTempPath(), "a.YTFBD")
+        Dim b = Path.Combine(Path.GetTempPath(), "b.YTFBD")
+        IO.File.Delete(a)
+        IO.File.Delete(b)
+        Using main = StartMainForm()
+            main.SaveFile(a)
+            main.SaveFile(b)
+        End Using
+        Using main = StartMainForm()
+            Dim first = Find(Of MenuStrip)(main, "MenuStrip1").Items.Cast(Of ToolStripItem)().
+                OfType(Of ToolStripMenuItem)().First().DropDownItems.Cast(Of ToolStripItem)().
+                Where(Function(i) i.Name.StartsWith("Menufile") AndAlso i.Available).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray()
+            Assert.Equal({"1." & a, "2." & b}, first)
+            Run(main, "Open_Click", CType(Member(main, "Menufile1"), Object), EventArgs.Empty)
+            Assert.Equal(a, EasyDB.StructureKit.StructureData.FileName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartReopensTheBackupOfTheLastSession()
+        Dim main = StartMainForm()
+        EasyDB.StructureKit.GetData().Tables("WallCommon").Rows(0)("WaterWeight") = 10.5
+        EasyDB.StructureKit.StructureData.BackupData()
+        Assert.True(IO.File.Exists(Path.Combine(Application.StartupPath, "temp", "temp.db")))
+        main.Dispose()
+        EasyDB.CreateNew()
+        Using again As New MainForm
+            again.Show()
+            Assert.Equal(10.5, CDbl(EasyDB.StructureKit.GetData().Tables("WallCommon").Rows(0)("WaterWeight")))
+        End Using
+    End Sub
+End Class
