@@ -5,12 +5,11 @@ Public Class ProjectFileTests
 
     <Fact>
     Public Sub SaveNewAndOpenKeepAChangedValueAndEveryTable()
-        Dim file = Path.Combine(Path.GetTempPath(), "roundtrip.YTFBD")
+        Dim file = Path.Combine(NewTempFolder(), "roundtrip.YTFBD")
         Using main = StartMainForm()
             Dim ds = EasyDB.StructureKit.GetData()
             ds.Tables("WallCommon").Rows(0)("WaterWeight") = 10.25
             Dim saved = RowCounts(ds)
-            If IO.File.Exists(file) Then IO.File.Delete(file)
             main.SaveFile(file)
             Assert.Equal("示例桶式基础防波堤BIM设计软件 V1.0[" & file & "]", main.Text)
 
@@ -33,10 +32,9 @@ Public Class ProjectFileTests
     Public Sub SavedProjectsAreListedUnderTheFileMenuAfterARestart()
         Dim list = Path.Combine(Application.StartupPath, "FileList.log")
         If IO.File.Exists(list) Then IO.File.Delete(list)
-        Dim a = Path.Combine(Path.GetTempPath(), "a.YTFBD")
-        Dim b = Path.Combine(Path.GetTempPath(), "b.YTFBD")
-        IO.File.Delete(a)
-        IO.File.Delete(b)
+        Dim folder = NewTempFolder()
+        Dim a = Path.Combine(folder, "a.YTFBD")
+        Dim b = Path.Combine(folder, "b.YTFBD")
         Using main = StartMainForm()
             main.SaveFile(a)
             main.SaveFile(b)

@@ -15,6 +15,10 @@ Public Module UiHelpers
         Return main
     End Function
 
+    Public Function NewTempFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+    End Function
+
     Public Function Find(Of T As Control)(root As Control, name As String) As T
         Return CType(root.Controls.Find(name, True)(0), T)
     End Function
