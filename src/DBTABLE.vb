@@ -1341,6 +1341,21 @@ Public Class DBTABLE
     End Sub
 
     ''' <summary>
+    ''' A lookup cell holds the key; it shows the lookup table's shown column for that key.
+    ''' </summary>
+    Private Sub DataGridView1_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
+        Dim Combo = TryCast(DataGridView1.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+        If Combo Is Nothing OrElse IsDBNull(e.Value) OrElse e.Value Is Nothing Then Return
+        For Each item As DataRowView In CType(Combo.DataSource, DataView)
+            If CStr(item(Combo.ValueMember)) = CStr(e.Value) Then
+                e.Value = item(Combo.DisplayMember)
+                e.FormattingApplied = True
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Clicking cell content also fires CellClick, so Cell_Clicked can be raised twice for one
     ''' click.
     ''' </summary>

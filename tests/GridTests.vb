@@ -48,7 +48,7 @@ Public Class GridTests
             Assert.Equal({"序号", "编号", "是否开孔"}, Enumerable.Range(0, 3).Select(Function(i) grid.HeaderText(i)))
             Assert.Equal({"YesNo1", "WithHoll", "是否开孔", "YesNo1", "OK", "Type"}, Enumerable.Range(0, 6).Select(Function(k) grid.TITLES(2, k)))
             Assert.Equal("", grid.TITLES(0, 3))
-            ' ID >= 0, ordered by ID; the lookup cell holds the key, the combo shows YesNo1.Type for it.
+            ' ID >= 0, ordered by ID; the lookup cell holds the key and shows YesNo1.Type for it.
             Assert.Equal(3, grid.RowCount)
             Assert.Equal({1.0, 2.0, 3.0}, Enumerable.Range(0, 3).Select(Function(r) grid.UnitValue(0, r)))
             Assert.Equal({False, True, False}, Enumerable.Range(0, 3).Select(Function(r) view.Rows(r).Cells(2).Value))
@@ -56,6 +56,7 @@ Public Class GridTests
             Assert.Equal("YesNo1", CType(combo.DataSource, DataView).Table.TableName)
             Assert.Equal("OK", combo.ValueMember)
             Assert.Equal("Type", combo.DisplayMember)
+            Assert.Equal({"无", "有", "无"}, Enumerable.Range(0, 3).Select(Function(r) view.Rows(r).Cells(2).FormattedValue))
 
             Dim changed = 0
             AddHandler grid.Cell_Changed, Sub() changed += 1
