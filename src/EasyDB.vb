@@ -480,6 +480,9 @@ Partial Public Class EasyDB
                 tablelist.Add(row)
             End If
         Next
+        For Each row As DataRow In tablelist
+            tbDataSet.Tables("DesignLoadCombinationList").Rows.Remove(row)
+        Next
 
         For Each row As DataRow In tbDataSet.Tables("DesignLoad").Rows
             loadname(row("ID")) = row("name")
@@ -501,8 +504,7 @@ Partial Public Class EasyDB
                         If rowss("LoadID" & i) <> 0 Then
                             ' The first load replaces the "n." prefix, and later loads are
                             ' appended with "+". For example, loads 1 and 11 give
-                            ' "极端高水位自重+极端高水位主动土压力(右边)". A combination with no loads keeps the
-                            ' label "n.".
+                            ' "极端高水位自重+极端高水位主动土压力(右边)".
                             If str1 = rowss("index").ToString & "." Then
                                 str1 = loadname(rowss("LoadID" & i))
                             Else

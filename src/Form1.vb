@@ -470,6 +470,7 @@ Partial Public Class MainForm
 
     Private Sub T_BasicParameters_Click(ByVal sender As Object, ByVal e As EventArgs) Handles T_BasicParameters.Click
         Dim Frm As New FrmBasicParameter
+        Frm.Mainformshow = Me
         Frm.ShowDialog()
     End Sub
 

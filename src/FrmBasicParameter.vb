@@ -266,7 +266,13 @@ Public Class FrmBasicParameter
 
     End Sub
     Sub DbtableEPParameter_changed() Handles DbtableEPParameter.Cell_Changed, DbtableEPParameter.Cell_Menupaste
+        ' redrawep's AcceptChanges resets the grid while it commits the edit; the grid then commits
+        ' it again and raises Cell_Changed anew, so a change raised during the redraw is skipped.
+        Static Drawing As Boolean
+        If Drawing Then Return
+        Drawing = True
         redrawep()
+        Drawing = False
     End Sub
     Sub redrawep()
         On Error Resume Next

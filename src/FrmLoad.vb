@@ -67,7 +67,8 @@ Public Class FrmLoad
         showcombinationlist()
         showDesignLoadCombinationTable()
         ' Only the combination tab stays visible, but the two removed pages are still bound to the
-        ' dataset.
+        ' dataset. It is selected first, as removing the selected page leaves the next one hidden.
+        TabControl1.SelectedTab = TabPageDesignLoadCombination
         TabControl1.TabPages.Remove(TabPageLoadDefine)
         TabControl1.TabPages.Remove(TabPageLoadParameter)
     End Sub
@@ -156,9 +157,9 @@ Public Class FrmLoad
 
     Private Sub ButOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOK.Click
         CreateLoads()
+        Me.Close()
         Mainformshow.Expand_node_Of_Loads
         RedrawAllShape
-        Me.Close()
     End Sub
 
     Private Sub TabControl1_TabIndexChanged(sender As Object, e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -382,7 +383,7 @@ Public Class FrmLoad
         For ii = 1 To CombinationTable.Rows.Count
             drs = CombinationTable.Rows(ii - 1)
             EXIT_FLAG = 0
-            If CombinationType <> drs("CombinationID") Then Return False
+            If CombinationType <> drs("ID") Then Continue For
             For nn = 1 To 10
                 ' Any nonzero difference counts as a mismatch. Slots are compared by position, and
                 ' unused slots must both be 0.

@@ -15,7 +15,7 @@ Public Class ComputeTests
 
     ''' <summary>Shows the solve form and answers the end message of the button's computation; the form is closed as the
     ''' program closes it, so that it lets go of the shared message events.</summary>
-    Private Shared Function Solve(main As MainForm, handler As String, Optional check As Action(Of FrmSolveSet) = Nothing) As List(Of String)
+    Friend Shared Function Solve(main As MainForm, handler As String, Optional check As Action(Of FrmSolveSet) = Nothing) As List(Of String)
         Dim f As New FrmSolveSet With {.Mainformshow = main}
         f.Show()
         Try

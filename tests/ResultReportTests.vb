@@ -4,13 +4,8 @@ Imports System.Text.RegularExpressions
 
 Public Class ResultReportTests
     Private Shared Sub ComputeAll(main As MainForm)
-        Using solve As New FrmSolveSet With {.Mainformshow = main}
-            solve.Show()
-            Answering(DialogResult.OK, Sub()
-                                           Click(solve, "CMDCompute_Click")
-                                           Click(solve, "Button1_Click")
-                                       End Sub)
-        End Using
+        ComputeTests.Solve(main, "CMDCompute_Click")
+        ComputeTests.Solve(main, "Button1_Click")
     End Sub
 
     ''' <summary>Runs work while the save dialog it opens is answered with file, typed and confirmed as a user would.</summary>
