@@ -43,17 +43,7 @@ Public Class ComputeTests
 
     ''' <summary>导入DXF文件, with the file dialog answered by the given path.</summary>
     Private Shared Sub ImportDxf(f As FrmSlopeSolve, file As String)
-        Dim dialog = CType(Member(f, "OpenFileDialog1"), OpenFileDialog)
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick, Sub()
-                                       For Each open In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
-                                           dialog.FileName = file
-                                           open.DialogResult = DialogResult.OK
-                                       Next
-                                   End Sub
-            timer.Start()
-            Click(f, "ButDXF_Click")
-        End Using
+        Assert.True(ChoosingFile(CType(Member(f, "OpenFileDialog1"), OpenFileDialog), file, Sub() Click(f, "ButDXF_Click")))
     End Sub
 
     ''' <summary>An ASCII DXF with two closed LWPOLYLINEs that share an edge (0,5)-(20,5), and an open ground line.</summary>

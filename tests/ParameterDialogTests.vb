@@ -2,43 +2,21 @@
 ''' The parameter dialogs (计算条件, 施工过程参数, 荷载组合, 钢筋设置) driven through their own handlers.
 ''' </summary>
 Public Class ParameterDialogTests
-    Private Shared Function NewMain() As MainForm
-        EasyDB.CreateNew()
-        Dim main As New MainForm
-        main.Show()
-        Return main
-    End Function
-
     ''' <summary>Runs work; each form of type T shown meanwhile (modal or not) gets act and is then closed.</summary>
     Private Shared Function Driving(Of T As Form)(work As Action, act As Action(Of T)) As Integer
         Dim count As Integer = 0
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each f In Application.OpenForms.OfType(Of T)().Where(Function(x) x.Visible).ToList()
-                                       timer.Stop()
-                                       count += 1
-                                       act(f)
-                                       If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-                                       timer.Start()
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            work()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
+        Dim busy = False
+        WhileTicking(Sub()
+                         If busy Then Return
+                         busy = True
+                         For Each f In Application.OpenForms.OfType(Of T)().Where(Function(x) x.Visible).ToList()
+                             count += 1
+                             act(f)
+                             If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                         Next
+                         busy = False
+                     End Sub, work)
         Return count
-    End Function
-
-    Private Shared Function SaveAndReopen() As DataSet
-        Dim path As String = IO.Path.GetTempFileName()
-        EasyDB.StructureKit.StructureData.Savefile(path)
-        EasyDB.CreateNew()
-        EasyDB.StructureKit.OpenFile(path)
-        IO.File.Delete(path)
-        Return EasyDB.StructureKit.GetData()
     End Function
 
     Private Shared Function LoadNodes(main As MainForm) As List(Of String)
@@ -48,7 +26,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub BasicParameterFromTheMenuSavesEveryTabAndRebuildsLoadsAndTree()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim ds As DataSet = EasyDB.StructureKit.GetData()
         Assert.Contains("r5.r1.r3", LoadNodes(main))
         Dim shown = Driving(Of FrmBasicParameter)(Sub() Click(main, "T_BasicParameters_Click"),
@@ -80,7 +58,7 @@ Public Class ParameterDialogTests
         Assert.Contains("r5.r1.r22", LoadNodes(main))
         main.Dispose()
 
-        ds = SaveAndReopen()
+        ds = SavedAndReopened()
         Assert.Equal(1.1, ds.Tables("WallCommon").Rows(0)("StructureImportanceCoeffcient1"))
         Assert.Equal(4.5, ds.Tables("WaterLevel").Select("ID=2")(0)("WaterLevel"))
         Assert.Single(ds.Tables("DesignLoad").Select("ID=22"))
@@ -88,7 +66,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub StructureGradeAndSeismicIntensityFillTheirCoefficients()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim f As New FrmBasicParameter With {.Mainformshow = main}
         f.Show()
         Dim grade = Find(Of ComboBox)(f, "CBO_JGDG")
@@ -111,7 +89,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub SoilEpCurveIsDrawnForASoilWithPointsAndRedrawnOnEdit()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim f As New FrmBasicParameter With {.Mainformshow = main}
         f.Show()
         Find(Of TabControl)(f, "TabControl1").SelectedIndex = 2
@@ -148,7 +126,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub SoilLayerSolveFillsUnderWallSoilLayerOrSaysTheBucketIsMissing()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim ds As DataSet = EasyDB.StructureKit.GetData()
         Dim f As New FrmBasicParameter With {.Mainformshow = main}
         f.Show()
@@ -168,7 +146,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub WorkParameterSolvesShowTheirResultsAndOkSaves()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim ds As DataSet = EasyDB.StructureKit.GetData()
         Dim f As New FormWorkParameterInput With {.Mainformshow = main}
         f.Show()
@@ -189,7 +167,7 @@ Public Class ParameterDialogTests
         Click(f, "Button3_Click")
         Assert.True(f.IsDisposed)
         main.Dispose()
-        ds = SaveAndReopen()
+        ds = SavedAndReopened()
         Assert.Equal(77.0, ds.Tables("StructureInstallation").Rows(0)("Q"))
         Assert.Equal(1.8, ds.Tables("SwimParameter").Rows(0)("WaveH"))
         Assert.Equal(2.5, ds.Tables("SwimParameter").Rows(0)("FreeBoardH"))
@@ -197,7 +175,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub LoadCombinationsAreListedAddedDeletedAndPutInTheTree()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim ds As DataSet = EasyDB.StructureKit.GetData()
         Dim combos As DataTable = ds.Tables("DesignLoadCombinationList")
         Dim f As New FrmLoad With {.Mainformshow = main}
@@ -255,14 +233,14 @@ Public Class ParameterDialogTests
         Assert.Equal(keys.Count, keys.Distinct().Count())
         main.Dispose()
 
-        ds = SaveAndReopen()
+        ds = SavedAndReopened()
         Assert.Empty(ds.Tables("DesignLoadCombinationList").Select("ID=4"))
         Assert.Single(ds.Tables("DesignLoadCombinationList").Select("ID=1 and LoadID1=2 and LoadID2=12 and LoadID3=0"))
     End Sub
 
     <Fact>
     Public Sub AddingTheSameCombinationTwiceKeepsOne()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim combos As DataTable = EasyDB.StructureKit.GetData().Tables("DesignLoadCombinationList")
         Dim f As New FrmLoad With {.Mainformshow = main}
         f.Show()
@@ -301,7 +279,7 @@ Public Class ParameterDialogTests
 
     <Fact>
     Public Sub SteelBarSetShowsTheProjectValuesAndOkWritesThemBack()
-        Dim main = NewMain()
+        Dim main = StartMainForm()
         Dim ds As DataSet = EasyDB.StructureKit.GetData()
         ds.Tables("SteelBarSet").Select("ID=3")(0)("C1") = 40
         ds.Tables("SteelBarSet").Select("ID=9")(0)("SteelBarfy") = 360
@@ -316,7 +294,7 @@ Public Class ParameterDialogTests
         Click(f, "Butok_Click")
         Assert.True(f.IsDisposed)
         main.Dispose()
-        ds = SaveAndReopen()
+        ds = SavedAndReopened()
         Dim set1 = ds.Tables("SteelBarSet").Select("ID=1")(0)
         Assert.Equal(4, set1("SteelBarMaterial"))
         Assert.Equal(435.0, set1("SteelBarfy"))

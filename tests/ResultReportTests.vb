@@ -8,27 +8,6 @@ Public Class ResultReportTests
         ComputeTests.Solve(main, "Button1_Click")
     End Sub
 
-    ''' <summary>Runs work while the save dialog it opens is answered with file, typed and confirmed as a user would.</summary>
-    Private Shared Function Saving(dialog As FileDialog, file As String, work As Action) As Boolean
-        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic
-        Dim shown = False
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
-                                   If form Is Nothing OrElse Not form.Visible Then Return
-                                   shown = True
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
-                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
-                               End Sub
-        timer.Start()
-        Try
-            work()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-        Return shown
-    End Function
 
     ''' <summary>Runs work, which opens a modal window, hands that window to inspect and then closes it.</summary>
     Private Shared Function Inspecting(work As Action, inspect As Action(Of Form)) As Form
@@ -128,7 +107,7 @@ Public Class ResultReportTests
                 For i = 1 To 13
                     Find(Of CheckBox)(report, "CheckBox" & i).Checked = True
                 Next
-                Assert.True(Saving(dialog, all, Sub() Answering(DialogResult.OK, Sub() Click(report, "Button4_Click"))))
+                Assert.True(ChoosingFile(dialog, all, Sub() Answering(DialogResult.OK, Sub() Click(report, "Button4_Click"))))
                 Assert.StartsWith("{\rtf1", IO.File.ReadAllText(all))
                 Dim text = ReportText(all)
                 For Each heading In {"设 计 计 算 书", "第1章 工程条件参数", "第2章 计算原理", "第3章 荷载计算结果", "第4章 抗倾抗滑稳定结果", "第5章 地基承载力验算",
@@ -146,7 +125,7 @@ Public Class ResultReportTests
                 For Each i In {1, 5, 7}
                     Find(Of CheckBox)(report, "CheckBox" & i).Checked = False
                 Next
-                Assert.True(Saving(dialog, some, Sub() Answering(DialogResult.OK, Sub() Click(report, "Button4_Click"))))
+                Assert.True(ChoosingFile(dialog, some, Sub() Answering(DialogResult.OK, Sub() Click(report, "Button4_Click"))))
                 text = ReportText(some)
                 Assert.DoesNotContain("设 计 计 算 书", text)
                 Assert.DoesNotMatch("第\d+章 内力结果", text)

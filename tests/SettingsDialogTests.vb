@@ -3,14 +3,6 @@
 ''' 桶基础, 防波堤布置), each opened as the program opens it and driven through its own handlers.
 ''' </summary>
 Public Class SettingsDialogTests
-    ''' <summary>Saves the project and opens it again, as 文件>保存 and 文件>打开 do; returns the reopened DataSet.</summary>
-    Private Shared Function SavedAndReopened() As DataSet
-        Dim file = Path.Combine(Path.GetTempPath(), "SettingsDialogTests.xml")
-        EasyDB.StructureKit.StructureData.Savefile(file)
-        EasyDB.StructureKit.OpenFile(file)
-        Return EasyDB.StructureKit.GetData()
-    End Function
-
     ''' <summary>Types a value into a cell of a DBTABLE grid and leaves the cell, as a user would.</summary>
     Private Shared Sub TypeCell(grid As DBTABLE, row As Integer, column As String, value As Object)
         Dim view = Find(Of DataGridView)(grid, "DataGridView1")

@@ -40,26 +40,50 @@ Public Module UiHelpers
         Run(form, handler, Nothing, EventArgs.Empty)
     End Sub
 
+    ''' <summary>Runs work while tick runs every 50 ms on the UI thread, also inside the modal dialogs that work shows.</summary>
+    Public Sub WhileTicking(tick As Action, work As Action)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub() tick()
+            timer.Start()
+            work()
+        End Using
+    End Sub
+
     ''' <summary>Every message box shown while this runs is answered with the given result; their texts are returned.</summary>
     Public Function Answering(answer As DialogResult, work As Action) As List(Of String)
         Dim seen As New List(Of String)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.GetType().Name.Contains("MessageBox") Then
-                                           Dim texts = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
-                                           seen.Add(String.Join(" ", texts) & " " & f.Text)
-                                           f.DialogResult = answer
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            work()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
+        WhileTicking(Sub()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                             If f.GetType().Name.Contains("MessageBox") Then
+                                 Dim texts = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
+                                 seen.Add(String.Join(" ", texts) & " " & f.Text)
+                                 f.DialogResult = answer
+                             End If
+                         Next
+                     End Sub, work)
         Return seen
+    End Function
+
+    ''' <summary>Runs work while the file dialog it opens is answered with file, typed and confirmed as a user would.</summary>
+    Public Function ChoosingFile(dialog As FileDialog, file As String, work As Action) As Boolean
+        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim shown = False
+        WhileTicking(Sub()
+                         Dim form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
+                         If form Is Nothing OrElse Not form.Visible Then Return
+                         shown = True
+                         CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
+                         CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+                     End Sub, work)
+        Return shown
+    End Function
+
+    ''' <summary>Saves the project and opens it again, as 文件>保存 and 文件>打开 do; returns the reopened DataSet.</summary>
+    Public Function SavedAndReopened() As DataSet
+        Dim file = Path.Combine(NewTempFolder(), "project.YTFBD")
+        EasyDB.StructureKit.StructureData.Savefile(file)
+        EasyDB.StructureKit.NewStructure()
+        EasyDB.StructureKit.OpenFile(file)
+        Return EasyDB.StructureKit.GetData()
     End Function
 End Module
