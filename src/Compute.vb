@@ -198,10 +198,13 @@ Public Class Compute
             StepRow = .Rows.Add()
             StepRow("Step") = 1
             StepRow("Expression") = "预制板搁置阶段"
+            StepRow = .Rows.Add()
             StepRow("Step") = 2
             StepRow("Expression") = "浮游阶段"
+            StepRow = .Rows.Add()
             StepRow("Step") = 3
             StepRow("Expression") = "施工阶段"
+            StepRow = .Rows.Add()
             StepRow("Step") = 4
             StepRow("Expression") = "使用阶段"
         End With

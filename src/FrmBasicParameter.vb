@@ -446,6 +446,7 @@ Public Class FrmBasicParameter
 
         If dr.Length = 0 Then
             MsgBox("未找到计算圆桶信息，请确认防波堤布置中有" & CBOBucketNumber.Text & "结构")
+            Exit Sub
         Else
             KNYC = dr(0)
             AxisKit.SetString(KNYC.Item("Axis"))

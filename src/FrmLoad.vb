@@ -373,6 +373,11 @@ Public Class FrmLoad
             drs("StableCoeff" & ii) = LoadCoeff(ii, LoadStateCoeff.ULS_persistent_transient_AND_serviceability_state)
 
         Next
+        ' The combination belongs to the latest stage (Step) of its loads, as the preset rows do.
+        drs("Step") = 1
+        For Each Load As DataRow In CombinationTable.DataSet.Tables("DesignLoad").Rows
+            If Array.IndexOf(LoadID, Load("ID"), 1, NLoad) > 0 Then drs("Step") = Math.Max(drs("Step"), Load("Step"))
+        Next
     End Sub
 
     Public Function IsCombinationEXIST(ByVal CombinationTable As DataTable, ByVal CombinationType As Integer, ByVal Load() As Integer, ByVal NLoad As Integer) As Boolean

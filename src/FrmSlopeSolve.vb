@@ -712,9 +712,8 @@ Public Class FrmSlopeSolve
         OpenFileDialog1.DefaultExt = "DXF"
         OpenFileDialog1.FileName = ""
 
-        Call OpenFileDialog1.ShowDialog()
-        ' The import proceeds only when Dir finds the chosen file.
-        If Dir(OpenFileDialog1.FileName) <> "" Then
+        ' The import proceeds only when the dialog is answered with OK and Dir finds the chosen file.
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK AndAlso Dir(OpenFileDialog1.FileName) <> "" Then
 
 
             Dim myparameter = EsSLSolver.GetAreaByDxfFile(OpenFileDialog1.FileName)

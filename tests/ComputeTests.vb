@@ -68,6 +68,7 @@ Public Class ComputeTests
                                                            Assert.Equal(100, Find(Of ProgressBar)(f, "ProgressBar2").Value)
                                                        End Sub)
             Assert.Contains("求解完成", boxes.Single())
+            Assert.Equal({"1预制板搁置阶段", "2浮游阶段", "3施工阶段", "4使用阶段"}, Rows("StepExpression").Select(Function(r) r("Step") & r("Expression")))
 
             Dim combinations = Rows("DesignLoadCombinationList")
             Assert.Equal(IDs(combinations, "CombinationID"), IDs(Rows("PlaneForceCombinationResult"), "CombinationID"))
@@ -85,6 +86,40 @@ Public Class ComputeTests
             Assert.Equal(groups, Rows("BeamStirrupBarResult").Count)
             ' A new project has no piles.
             Assert.Empty(Rows("PileSectionCheckResult"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACombinationAddedInTheLoadDialogTakesItsLoadsStageAndIsSolvedAndShown()
+        Using main = StartMainForm()
+            ' 添加一组 in 荷载组合: 设计高水位自重 + 设计高水位主动土压力(右边), both loads of stage 4.
+            Dim f As New FrmLoad With {.Mainformshow = main}
+            f.Show()
+            Dim AddCombination = Function(id1 As Integer, id2 As Integer)
+                                     For Each r As DataRow In CType(Member(f, "LoadListTable"), DataTable).Rows
+                                         r("选择") = (r("ID") = id1 OrElse r("ID") = id2)
+                                     Next
+                                     Click(f, "cmdaddcombination_Click")
+                                     Return Rows("DesignLoadCombinationList").Single(Function(r) CInt(r("ID")) = 1 AndAlso CInt(r("LoadID1")) = id1 AndAlso CInt(r("LoadID2")) = id2 AndAlso CInt(r("LoadID3")) = 0)
+                                 End Function
+            Dim added = AddCombination(2, 12)
+            ' 均匀抽气 + 局部抽气 are loads of stage 3 (施工阶段).
+            Assert.Equal(3, CInt(AddCombination(86, 87)("Step")))
+            Click(f, "ButOK_Click")
+            Assert.Equal(4, CInt(added("Step")))
+            Assert.Equal("设计高水位自重+设计高水位主动土压力(右边)", added("LoadNames"))
+
+            Assert.Contains("求解完成", Solve(main, "CMDCompute_Click").Single())
+            Dim id = CInt(added("CombinationID"))
+            Assert.Contains(id, IDs(Rows("PlaneForceCombinationResult"), "CombinationID"))
+            ' 效应组合值结果 lists it under its type and shows its rows.
+            Using shown As New FrmForceCombinationResult With {.Mainformshow = main}
+                shown.Show()
+                Find(Of ComboBox)(shown, "CboLoads").SelectedValue = id
+                Assert.Equal(id, Find(Of ComboBox)(shown, "CboLoads").SelectedValue)
+                Assert.Equal(Rows("PlaneForceCombinationResult").Where(Function(r) CInt(r("CombinationID")) = id).Count(), Find(Of DBTABLE)(shown, "Dbtable1").RowCount)
+                Assert.NotEqual(0, Find(Of DBTABLE)(shown, "Dbtable1").RowCount)
+            End Using
         End Using
     End Sub
 
@@ -167,6 +202,11 @@ Public Class ComputeTests
             Assert.Equal({"1,2,3,4", "4,3,5,6"}, Rows("SlopeArea").Select(Function(r) CStr(r("Area"))).ToArray())
             Assert.Equal({10.0, 2.5}, {CDbl(Rows("SlopeArea")(0)("x0")), CDbl(Rows("SlopeArea")(0)("y0"))})
             Assert.Equal({6, 5}, Rows("SlopeGroundLine").Select(Function(r) CInt(r("NodeID"))).ToArray())
+            ' A cancelled file dialog leaves the imported geometry as it is.
+            ImportDxf(f, Nothing)
+            Assert.Equal(nodes, Rows("SlopeNode").Select(Function(r) $"{r("ID")}:{r("x")},{r("y")}").ToArray())
+            Assert.Equal(2, Rows("SlopeArea").Count)
+            Assert.Equal(2, Rows("SlopeGroundLine").Count)
 
             Click(f, "ButtonAutoCombination_Click")
             RunSlope(f)

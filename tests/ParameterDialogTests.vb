@@ -137,9 +137,14 @@ Public Class ParameterDialogTests
         Assert.Equal({5, 6, 7, 8}, ids)
         Assert.Equal(CStr(Math.Round(Math.Tan(10 / 180 * Math.PI), 2)), Find(Of TextBox)(f, "TxtWallfrictionCoeffcient").Text)
 
+        ' After that message nothing changes: the layers and a typed friction stay.
         Find(Of ComboBox)(f, "CBOBucketNumber").Text = "99"
+        Find(Of TextBox)(f, "TxtWallfrictionCoeffcient").Text = "0.33"
+        ds.Tables("UnderWallSoilLayer").Rows(0)("DownLevel") = -99
         msgs = Answering(DialogResult.OK, Sub() Click(f, "ButtonSoilLayerSolve_Click"))
         Assert.Contains(msgs, Function(m) m.Contains("未找到计算圆桶信息"))
+        Assert.Equal("0.33", Find(Of TextBox)(f, "TxtWallfrictionCoeffcient").Text)
+        Assert.Equal(-99.0, ds.Tables("UnderWallSoilLayer").Rows(0)("DownLevel"))
         f.Dispose()
         main.Dispose()
     End Sub

@@ -64,7 +64,8 @@ Public Module UiHelpers
         Return seen
     End Function
 
-    ''' <summary>Runs work while the file dialog it opens is answered with file, typed and confirmed as a user would.</summary>
+    ''' <summary>Runs work while the file dialog it opens is answered with file, typed and confirmed as a user would, or
+    ''' cancelled where file is Nothing.</summary>
     Public Function ChoosingFile(dialog As FileDialog, file As String, work As Action) As Boolean
         Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim shown = False
@@ -72,6 +73,10 @@ Public Module UiHelpers
                          Dim form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
                          If form Is Nothing OrElse Not form.Visible Then Return
                          shown = True
+                         If file Is Nothing Then
+                             form.DialogResult = DialogResult.Cancel
+                             Return
+                         End If
                          CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
                          CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
                      End Sub, work)
