@@ -406,7 +406,7 @@ Public Class DBTABLE
                 Dim IsBoolean As Boolean = False
                 IsBoolean = value.Columns(TITLES(i, 1)).DataType Is GetType(Boolean)
                 If TITLES(i, 3) <> "" Then
-                    Dim Combo As New DataGridViewComboBoxColumn
+                    Dim Combo As New DataGridViewComboBoxColumn With {.CellTemplate = New LookUpCell}
                     Combo.DataSource = New DataView(M_Database.Tables(TITLES(i, 3)))
                     Combo.ValueMember = TITLES(i, 4)
                     Combo.DisplayMember = TITLES(i, 5)
@@ -1346,14 +1346,34 @@ Public Class DBTABLE
     Private Sub DataGridView1_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
         Dim Combo = TryCast(DataGridView1.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
         If Combo Is Nothing OrElse IsDBNull(e.Value) OrElse e.Value Is Nothing Then Return
-        For Each item As DataRowView In CType(Combo.DataSource, DataView)
-            If CStr(item(Combo.ValueMember)) = CStr(e.Value) Then
-                e.Value = item(Combo.DisplayMember)
-                e.FormattingApplied = True
-                Exit For
+        e.FormattingApplied = LookUp(Combo.DataSource, Combo.ValueMember, Combo.DisplayMember, e.Value)
+    End Sub
+
+    ''' <summary>
+    ''' Replaces Value by the ToMember of the lookup row whose FromMember matches it, and returns
+    ''' whether one does.
+    ''' </summary>
+    Private Shared Function LookUp(ByVal View As DataView, ByVal FromMember As String, ByVal ToMember As String, ByRef Value As Object) As Boolean
+        For Each item As DataRowView In View
+            If CStr(item(FromMember)) = CStr(Value) Then
+                Value = item(ToMember)
+                Return True
             End If
         Next
-    End Sub
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The cell of a lookup column: the shown text that its combo box commits is stored as the key
+    ''' for that text (Mono's combo-box cell would store the text itself).
+    ''' </summary>
+    Private Class LookUpCell
+        Inherits DataGridViewComboBoxCell
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
+            If LookUp(DataSource, DisplayMember, ValueMember, formattedValue) Then Return formattedValue
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+    End Class
 
     ''' <summary>
     ''' Clicking cell content also fires CellClick, so Cell_Clicked can be raised twice for one

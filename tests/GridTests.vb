@@ -134,6 +134,29 @@ Public Class GridTests
     End Sub
 
     <Fact>
+    Public Sub ChoosingALookupEntryStoresItsKey()
+        Using main = StartMainForm()
+            ' 设置 > 材料设置: 钢材 in the first row's 材料类型 cell.
+            Dim f As New FrmmaterialSet With {.Mainformshow = main}
+            f.Show()
+            Dim view = Find(Of DataGridView)(Find(Of DBTABLE)(f, "Dbtable2"), "DataGridView1")
+            Dim errors = 0
+            AddHandler view.DataError, Sub() errors += 1
+            view.CurrentCell = view.Rows(0).Cells("MaterialType")
+            view.BeginEdit(True)
+            Dim combo = CType(view.EditingControl, ComboBox)
+            combo.SelectedIndex = combo.FindStringExact("钢材")
+            view.CurrentCell = view.Rows(1).Cells(0)
+            Assert.Equal(0, errors)
+            Assert.False(view.Rows(0).Cells("MaterialType").IsInEditMode)
+            Dim material = CType(view.Rows(0).DataBoundItem, DataRowView).Row
+            Assert.Equal(1, CInt(material("MaterialType")))
+            Assert.Equal("钢材", view.Rows(0).Cells("MaterialType").FormattedValue)
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LoadCombinationGridShowsItsTypeAndPastesIntoTheRowItShows()
         Dim main = StartMainForm()
         Dim f As New FrmLoad With {.Mainformshow = main}
