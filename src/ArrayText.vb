@@ -337,10 +337,22 @@ Public Class ArrayText
 
             ' The old boxes are removed here because the ReDim below drops the old TextLabel
             ' objects without Preserve.
+            For i = 0 To LabelTextArray.Length - 1
+                RemoveHandler LabelTextArray(i).TextChanged, AddressOf EventChange
+                LabelTextArray(i).GetText.Dispose()
+                LabelTextArray(i).GetLabel.Dispose()
+            Next
             Me.Controls.Clear()
             ReDim LabelTextArray(m_nbox - 1)
 
             SetNewText(1, m_nbox)
+            For i = 0 To m_nbox - 1
+                LabelTextArray(i).TextWidth = m_TextWidth
+                LabelTextArray(i).TextHeight = m_TextHeight
+                LabelTextArray(i).LabelWidth = m_LabelWidth
+                LabelTextArray(i).LabelHeight = m_LabelHeight
+            Next
+            Call ResizeTextLabel()
 
             For i = 1 To TEXTARRAY.Length
                 Dim vararray() As String
