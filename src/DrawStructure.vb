@@ -120,6 +120,7 @@ Friend Class DrawStructure
             Next
             ' Labels sit 2 units to the right of each area's right-hand corners and show the
             ' elevation rounded to 2 decimals.
+            Level = New Easy.EsLevel
             Level.x = WallArea.ConnerPoint.DownRightPoint.x + 2
             Level.y = 0
             Level.z = WallArea.ConnerPoint.DownRightPoint.y
@@ -145,11 +146,13 @@ Friend Class DrawStructure
         Next
         For Each WallSoil In WallParamter.WallBackSoils
             Dim Lstep = 0.5
-            ' Hatch lines are 0.5 apart, with at least 2 intervals. For example, x1 = 0 and x2 = 3
+            ' Hatch lines are spread evenly over the band, about 0.5 apart, with at least 2
+            ' intervals. For example, x1 = 0 and x2 = 3
             ' give nL = 6 and seven lines at x = 0, 0.5, …, 3. Each line runs from the lower edge
             ' (y1 to y2) to the upper edge (y3 to y4), with both edges interpolated over the same
             ' nL.
             Dim nL As Integer = Math.Max((WallSoil.x2 - WallSoil.x1) / Lstep, 2)
+            Lstep = (WallSoil.x2 - WallSoil.x1) / nL
             Dim StepL As Double = (WallSoil.y2 - WallSoil.y1) / nL
             Dim StepL1 As Double = (WallSoil.y4 - WallSoil.y3) / nL
             For ip = 0 To nL
@@ -238,7 +241,7 @@ Friend Class DrawStructure
             Line.z2 = WallFront.GroundLevel + WallFront.SuppressionLayerH
             StructureSlab.GroundLines.Add(Line)
             Level = New Easy.EsLevel
-            Level.x = WallFront.SuppressionLayerL1 / 2
+            Level.x = -WallFront.SuppressionLayerL1 / 2
             Level.y = 0
             Level.z = WallFront.GroundLevel + WallFront.SuppressionLayerH
             Level.Text = Math.Round(WallFront.GroundLevel + WallFront.SuppressionLayerH, 2)
