@@ -266,7 +266,7 @@ Partial Public Class EasyDB
 
         TC = New DataTable("WallTooth")
         DC = TC.Columns
-        DC.Add("B1", Type.GetType("System.Int32"))
+        DC.Add("B1", Type.GetType("System.Double"))
         DC.Add("B2", Type.GetType("System.Double"))
         DC.Add("H", Type.GetType("System.Double"))
         DC.Add("WithFrontTooth", Type.GetType("System.Double"))
