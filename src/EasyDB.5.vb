@@ -512,6 +512,7 @@ Partial Public Class EasyDB
         collection8.Add("x", Type.GetType("System.Double"))
         collection8.Add("y", Type.GetType("System.Double"))
         collection8.Add("z", Type.GetType("System.Double"))
+        data.Tables.Add(dt_)
 
 
 
