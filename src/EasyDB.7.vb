@@ -536,7 +536,7 @@ Partial Public Class EasyDB
         dr = dt.Rows.Add()
         dr("Step") = 4
         dr("CombinationID") = 20
-        dr("LoadNames") = "设计低水位自重+设计高水位主动土压力(右边)+设计低水位波吸力+设计低水位地面荷载"
+        dr("LoadNames") = "设计低水位自重+设计低水位主动土压力(右边)+设计低水位波吸力+设计低水位地面荷载"
         dr("ID") = 4
         dr("Index") = 3
         dr("WaterLevel") = 3
@@ -554,7 +554,7 @@ Partial Public Class EasyDB
         dr = dt.Rows.Add()
         dr("Step") = 4
         dr("CombinationID") = 21
-        dr("LoadNames") = "设计低水位自重+设计高水位主动土压力(左边)+设计低水位波压力+设计低水位地面荷载"
+        dr("LoadNames") = "设计低水位自重+设计低水位主动土压力(左边)+设计低水位波压力+设计低水位地面荷载"
         dr("ID") = 4
         dr("Index") = 4
         dr("WaterLevel") = 3
@@ -647,7 +647,7 @@ Partial Public Class EasyDB
         dr("LoadID1") = 2
         dr("Coeff1") = 1.0
         dr("LoadID2") = 12
-        dr("Coeff2") = 0.6
+        dr("Coeff2") = 1.0
         dr("LoadID3") = 62
         dr("Coeff3") = 0.6
         dr("StableCombination") = 1
