@@ -32,9 +32,9 @@ Partial Public Class EasyDB
             .Add("ID", Type.GetType("System.Int32"))
             .Add("x1", Type.GetType("System.Double"))
             .Add("x2", Type.GetType("System.Double"))
-            ' Q is typed Int32 while the other load values are Double. A DirectCast of this field
-            ' to Double fails on the boxed Integer, so readers must convert it instead.
-            .Add("Q", Type.GetType("System.Int32"))
+            ' Q is typed Double like the other load values, so fractional loads are kept as
+            ' entered.
+            .Add("Q", Type.GetType("System.Double"))
         End With
         With dt
             ' No primary key or unique constraint is declared on any table here. Rows left at the
