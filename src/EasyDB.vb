@@ -42,6 +42,7 @@ Partial Public Class EasyDB
         ' Maps screen DPI to a scale where 96 DPI gives 1. For example, 120 DPI gives (24 ×
         ' 1.041666 / 100) + 1 ≈ 1.25, and 144 DPI gives about 1.5.
         MonitorScale = (currnetGraphic.DpiX - 96) * 1.041666 / 100 + 1
+        currnetGraphic.Dispose()
     End Sub
 
 #End Region
@@ -530,7 +531,7 @@ Partial Public Class EasyDB
         ' Replaces the shared kit. CreateLoads and ClearLoads read this instance.
         StructureKit = New EasyStructureKit
 
-        StructureKit.StructureData.BackUpFileName = Reflection.Assembly.GetExecutingAssembly.Location & "\temp\temp.db"
+        StructureKit.StructureData.BackUpFileName = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\temp\temp.db"
 
         BuildDesignTable()
 
