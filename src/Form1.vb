@@ -121,12 +121,12 @@ Partial Public Class MainForm
 
         If SelectedObject.RigidLinks.Count <> 0 Then
             TabControl6.TabPages.Add(TabRigidLink)
-            PropertyGridSolid.SelectedObject = New Easy.Structure.EsRigidLinkPropertyForView(SelectedObject.RigidLinks)
+            PropertyGridRigidLink.SelectedObject = New Easy.Structure.EsRigidLinkPropertyForView(SelectedObject.RigidLinks)
         End If
 
         If SelectedObject.CoupleNodes.Count <> 0 Then
             TabControl6.TabPages.Add(TabCoupleNode)
-            PropertyGridNode.SelectedObject = New Easy.Structure.EsCoupleNodePropertyForView(SelectedObject.CoupleNodes)
+            PropertyGridCouplenode.SelectedObject = New Easy.Structure.EsCoupleNodePropertyForView(SelectedObject.CoupleNodes)
         End If
 
 
