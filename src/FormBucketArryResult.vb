@@ -21,7 +21,7 @@ Public Class FormBucketArryResult
         table.Columns("Y").DefaultValue = 0
         BucketArrayFlatResult.Table("GroyneID As [防波堤编号],CornerID As [节点编号],X As [坐标X(m)],Y As [坐标Y(m)],AisleOrWavesPlate.Name As [走道板类型],YesNo1.Type As [是否有衔接桶],CohesionBucket.Name As [衔接桶类型],Property As [说明]" _
                    , "AisleOrWavesPlate, YesNO1, CohesionBucket" _
-                   , "BucketType.ID=GroyneParameter.BucketType AND AisleOrWavesPlate.ID=GroyneParameter.AisleOrWavesPlateType AND YesNO1.OK=GroyneParameter.IsUpBucket AND CohesionBucket.ID=GroyneParameter.CohesionBucketType" _
+                   , "AisleOrWavesPlate.ID=GroyneParameter.AisleOrWavesPlateType AND YesNO1.OK=GroyneParameter.IsUpBucket AND CohesionBucket.ID=GroyneParameter.CohesionBucketType" _
                    , "GroyneParameter.CornerID" _
                    , "") = mydataset.Tables("GroyneParameter")
         BucketArrayFlatResult.ColumnHeadersHeight = 60 * EasyDB.MonitorScale
@@ -101,7 +101,9 @@ Public Class FormBucketArryResult
     Public Function IsTableHasSameAxis(ByRef Atable As DataTable) As Boolean
         Dim alist As New List(Of String)
         For Each aRow As DataRow In Atable.Rows
-            alist.Add(aRow("Axis"))
+            If aRow.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(aRow("Axis")) Then
+                alist.Add(aRow("Axis"))
+            End If
         Next
         alist.Sort()
         For i As Integer = 0 To alist.Count - 2
@@ -153,7 +155,7 @@ Public Class FormBucketArryResult
                     ' turn.
                     aX2 = PreSetaX
                     aY2 = PreSetaY
-                    If Groyne_ParameterRows.Length > 2 And j < Groyne_ParameterRows.Length - 2 Then
+                    If Groyne_ParameterRows.Length > 2 And j < Groyne_ParameterRows.Length - 2 AndAlso Groyne_ParameterRows(j + 1)("GroyneID") = Groyne_ParameterRows(j + 2)("GroyneID") Then
                         ' Slopes of the two legs meeting at node j+1. Vertical legs get fixed
                         ' pairs instead: two vertical legs get an equal pair and other vertical
                         ' cases an unequal one, since later code tests only equality.
@@ -176,17 +178,17 @@ Public Class FormBucketArryResult
                         End If
                     End If
                     OkSata = False
-                    ' A corner bucket is added only when a third node follows and the two slopes
-                    ' differ and are not negatives of each other. The last segment of the list
-                    ' never gets one.
-                    If Groyne_ParameterRows.Length > 2 And j <> Groyne_ParameterRows.Length - 2 And PreSetaX <> PreSetaY And PreSetaX <> -PreSetaY Then
+                    ' A corner bucket is added only when a third node of the same breakwater
+                    ' follows and the two slopes differ. The last segment of the list never gets
+                    ' one.
+                    If Groyne_ParameterRows.Length > 2 And j <> Groyne_ParameterRows.Length - 2 AndAlso Groyne_ParameterRows(j + 1)("GroyneID") = Groyne_ParameterRows(j + 2)("GroyneID") And PreSetaX <> PreSetaY Then
                         OkSata = True
                         ControlSafeLength = ComputeControlSafeLength(L, B, Gap, Groyne_ParameterRows(j)("X"), Groyne_ParameterRows(j)("Y"), Groyne_ParameterRows(j + 1)("X"), Groyne_ParameterRows(j + 1)("Y"), Groyne_ParameterRows(j + 2)("X"), _
                                                      Groyne_ParameterRows(j + 2)("Y"))
                         ' Count of whole straight buckets that fit before the corner; Int floors.
                         ' For example, GroyneXD 98, ControlSafeLength 10.5, AddNum 0 and pitch 21
                         ' give 4, leaving aX22 = 98 − 84 = 14 for the corner.
-                        i = Int((GroyneXD - ControlSafeLength - AddNum) / (B + Gap))
+                        i = Math.Max(0, Int((GroyneXD - ControlSafeLength - AddNum) / (B + Gap)))
                         aX22 = GroyneXD - i * (B + Gap) - AddNum
                         Call GetBucketCenter(L, B, Gap, aX22, ControlSafeLength, Groyne_ParameterRows(j)("X"), Groyne_ParameterRows(j)("Y"), Groyne_ParameterRows(j + 1)("X"), Groyne_ParameterRows(j + 1)("Y"), Groyne_ParameterRows(j + 2)("X"), _
                                                      Groyne_ParameterRows(j + 2)("Y"), aX0, aY0, xx, yy)
