@@ -260,9 +260,8 @@ Partial Public Class FormBucketInput
         Dr = EasyDB.StructureKit.GetData.Tables("AisleOrWavesPlate").Rows(0)
 
         T.UPSlabB = Dr("UPSlabB")
-        ' This assignment overwrites the DownBucketWallH value set from BucketParameter above, so
-        ' the solver receives UPSlabH for that property.
-        T.DownBucketWallH = Dr("UPSlabH")
+        ' The up-slab thickness is taken from the same AisleOrWavesPlate row.
+        T.UPSlabH = Dr("UPSlabH")
         T.WaveBreakBoardHeight = Dr("WaveBreakBoardHeight")
         T.WaveBreakBoardB = Dr("WaveBreakBoardB")
         T.UpSlabBlockB = Dr("UpSlabBlockB")
