@@ -21,7 +21,7 @@ Public Class FormSoilLayerParameterInput
 
         Rad_DwgLevel.Checked = True
         Dbtable_SoilParameter.Database = StructureKit.GetData()
-        Dbtable_SoilParameter.Table("Name AS [土层名称],OverWaterWeight AS [水上重度(kN/m^3)],UnderWaterWeight AS [饱和重度(kN/m^3)],OverWaterPhi AS [水上摩擦角(°)],OverWaterC AS [水上粘结力(kPa)],UnderWaterPhi AS [水下摩擦角(°)],UnderWaterC AS [水上粘结力(kPa)],SideResistance As [侧摩阻力(kPa)],EndResistance As [端阻力(kPa)],M As [地基M系数(kN/m^3)],fak As [地基承载力设计值(kPa)],Es As [压缩模量(kPa)]", "", "", "", "ID>0") = StructureKit.GetData.Tables("SoilParameter")
+        Dbtable_SoilParameter.Table("Name AS [土层名称],OverWaterWeight AS [水上重度(kN/m^3)],UnderWaterWeight AS [饱和重度(kN/m^3)],OverWaterPhi AS [水上摩擦角(°)],OverWaterC AS [水上粘结力(kPa)],UnderWaterPhi AS [水下摩擦角(°)],UnderWaterC AS [水下粘结力(kPa)],SideResistance As [侧摩阻力(kPa)],EndResistance As [端阻力(kPa)],M As [地基M系数(kN/m^3)],fak As [地基承载力设计值(kPa)],Es As [压缩模量(kPa)]", "", "", "", "ID>0") = StructureKit.GetData.Tables("SoilParameter")
         Dbtable_SoilParameter.DataSource = StructureKit.GetData.Tables("SoilParameter")
         Dbtable_SoilParameter.RowHeadersWidth = 25 * MonitorScale
         Dbtable_SoilParameter.ColumnHeadersHeight = 60 * MonitorScale
