@@ -237,8 +237,7 @@ Public Class FrmBasicParameter
         On Error Resume Next
         DbtableSoilLayer.Database = mydataset
         DbtableSoilLayer.Table("SoilParameter.Name AS [土层名称]" &
-                                       ",DownLevel AS [底部高程(m)]" &
-                                       "N/m^3)", "SoilParameter", "SoilParameter.ID=UnderWallSoilLayer.SoilID", "", "") = mydataset.Tables("UnderWallSoilLayer")
+                                       ",DownLevel AS [底部高程(m)]", "SoilParameter", "SoilParameter.ID=UnderWallSoilLayer.SoilID", "", "") = mydataset.Tables("UnderWallSoilLayer")
         DbtableSoilLayer.ColWidth(-1) = 60 * EasyDB.MonitorScale
         DbtableSoilLayer.ColWidth(0) = 200 * EasyDB.MonitorScale
     End Sub
