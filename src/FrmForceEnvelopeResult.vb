@@ -30,7 +30,7 @@ Public Class FrmForceEnvelopeResult
     End Sub
     Public Sub showData(CombinationID As Integer)
         Dbtable1.Database = mydataset
-        Dbtable1.Table("PlaneForceResultLocation.Name as [位置],M as [M(kNm/m)],Q as [Q(kN/m)],S as [应力S(kPa)]", "PlaneForceResultLocation", "PlaneForceCombinationResult.Location=PlaneForceResultLocation.Location", "", "CombinationID=" & CombinationID) = mydataset.Tables("PlaneForceEnvelopeResult")
+        Dbtable1.Table("PlaneForceResultLocation.Name as [位置],M as [M(kNm/m)],Q as [Q(kN/m)],S as [应力S(kPa)]", "PlaneForceResultLocation", "PlaneForceEnvelopeResult.Location=PlaneForceResultLocation.Location", "", "CombinationID=" & CombinationID) = mydataset.Tables("PlaneForceEnvelopeResult")
         ' Sizes follow the monitor scale; at a scale of 2 the header height is 90.
         Dbtable1.ColumnHeadersHeight = 45 * EasyDB.MonitorScale
         Dbtable1.RowHeadersWidth = 25 * EasyDB.MonitorScale
