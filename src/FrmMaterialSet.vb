@@ -54,13 +54,15 @@ Public Class FrmmaterialSet
         System.Windows.Forms.Help.ShowHelp(Me, Application.StartupPath & "\TSJCJGhelp.chm", HelpNavigator.Topic, "辅助功能.htm")
     End Sub
 
-    Private Sub FrmMaterialProperty_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FrmMaterialProperty_FormClosed(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If mydataset.HasChanges Then
-            ' Any answer but Yes, including Cancel, discards the edits, since the form has already
-            ' closed.
-            If MsgBox("是否保存当前数据？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "是否保存") = MsgBoxResult.Yes Then
+            ' Yes saves the edits, Cancel keeps the form open, and No discards the edits.
+            Dim answer As MsgBoxResult = MsgBox("是否保存当前数据？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "是否保存")
+            If answer = MsgBoxResult.Yes Then
                 UpdateID()
                 mydataset.Tables("material").AcceptChanges()
+            ElseIf answer = MsgBoxResult.Cancel Then
+                e.Cancel = True
             Else
                 Dbtable2.RejectChanges()
             End If
