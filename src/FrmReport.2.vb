@@ -106,12 +106,12 @@ Partial Public Class FrmReport
         Dim onlyname As String
         If SFileName <> "" Then
             Dim atemp() As String
-            ' The part before the first dot is taken, then the part after the last backslash. For
-            ' example, "D:\work\wall.dat" becomes "wall.Doc". A dot in a folder name cuts the path
-            ' earlier: "D:\a.b\wall.dat" gives "a.Doc".
-            atemp = Split(SFileName, ".", , CompareMethod.Text)
-            Dim btemp() As String = Split(atemp(0), "\", , CompareMethod.Text)
-            onlyname = btemp(btemp.Length - 1)
+            ' The part after the last backslash is taken, then the part before its first dot. For
+            ' example, "D:\work\wall.dat" becomes "wall.Doc", and "D:\a.b\wall.dat" also gives
+            ' "wall.Doc".
+            atemp = Split(SFileName, "\", , CompareMethod.Text)
+            Dim btemp() As String = Split(atemp(atemp.Length - 1), ".", , CompareMethod.Text)
+            onlyname = btemp(0)
             SaveReportDialog.FileName = onlyname + ".Doc"
         Else
             ' With no structure file name, the suggested name is a fixed default.
@@ -125,7 +125,9 @@ Partial Public Class FrmReport
             ' Dir returns an empty string when no file matches, so any existing file at the chosen
             ' path is deleted before saving.
             If Dir(Me.SaveReportDialog.FileName) <> "" Then Kill(Me.SaveReportDialog.FileName)
+            Err.Clear()
             SETTING_DOCUMENT.SaveToFile(Me.SaveReportDialog.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description) : Exit Sub
             ' Opens the saved file with the program Windows associates with its extension.
             Process.Start(Me.SaveReportDialog.FileName)
         End If
