@@ -24,8 +24,8 @@ Partial Public Class FrmReport
         ' Only the family and size are kept, so bold or italic picked in the dialog never reaches
         ' the document.
         SETTING_DOCUMENT.SetFont(New Font(HeaderFont.FontFamily, HeaderFont.Size, FontStyle.Regular))
-        SETTING_DOCUMENT.Write(TxtHeader.Text)
         SETTING_DOCUMENT.SetForegroundColor(headerColor)
+        SETTING_DOCUMENT.Write(TxtHeader.Text)
         SETTING_DOCUMENT.HeaderEnd()
 
         SETTING_DOCUMENT.FooterStart()
