@@ -90,8 +90,8 @@ Partial Public Class FrmReport
         ' section uses a different pair (1.25 / 1.35), so the two entries cannot share one text.
         SETTING_DOCUMENT.Write("——结构系数，无波浪作用取1.0，有波浪作用取1.1；")
         SETTING_DOCUMENT.WriteLine("")
-        SETTING_DOCUMENT.Write("  γ{\sub G}")
         SETTING_DOCUMENT.SetFont(New Font("Cambria Math", 12, FontStyle.Regular))
+        SETTING_DOCUMENT.Write("  γ{\sub G}")
         SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Regular))
         SETTING_DOCUMENT.Write("——结构和土体自重产生的摩擦阻力分项系数，取")
         SETTING_DOCUMENT.SetFont(New Font("Cambria Math", 12, FontStyle.Regular))
@@ -328,7 +328,7 @@ Partial Public Class FrmReport
         ' Fk adds up, strip by strip across the computation width, the smaller of the ultimate
         ' stress and the acting stress, each times the strip width.
         SETTING_DOCUMENT.WriteLine("  F{\sub k}=Σmin(P{\sub zj},P{\sub vj})ΔB")
-        SETTING_DOCUMENT.WriteLine("  P{\sub vj}{\super *}=K{\super *}P{\sub vj}{\super *}")
+        SETTING_DOCUMENT.WriteLine("  P{\sub vj}{\super *}=K{\super *}P{\sub vj}")
         SETTING_DOCUMENT.WriteLine("  K{\super *}=P{\sub z}/V{\sub d}")
         SETTING_DOCUMENT.WriteLine("  P{\sub z}=ΣP{\sub zj}ΔB")
         SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Regular))
@@ -468,6 +468,7 @@ Partial Public Class FrmReport
         ' required freeboard is 0.5 + 1.0 + 0.5 = 2.0 m.
         SETTING_DOCUMENT.WriteLine("F≥tan(θ)B/2+2h/3+S")
         SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Regular))
+        SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.Left)
         SETTING_DOCUMENT.WriteLine("依据《码头结构设计规范》JTS 167-2018 第7.6.15定倾半径计算公式如下：")
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.Center)
         SETTING_DOCUMENT.SetFont(New Font("Cambria Math", 12, FontStyle.Regular))
@@ -800,7 +801,7 @@ Partial Public Class FrmReport
 
         SETTING_DOCUMENT.Write("  β{\sub h}")
         SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Regular))
-        SETTING_DOCUMENT.Write("——截面有效高度(mm)；")
+        SETTING_DOCUMENT.Write("——截面高度影响系数；")
         SETTING_DOCUMENT.WriteLine("")
 
 
@@ -834,7 +835,7 @@ Partial Public Class FrmReport
         ' This line separates large and small eccentric compression by comparing ξ with the
         ' balanced limit. Only in the large-eccentricity case is the steel stress taken at its
         ' design strength.
-        SETTING_DOCUMENT.WriteLine("  当ξ≤ξ时为大偏压受压构建，取σ{\sub s}=f{\sub y}和σ{\sub p}=f{\sub py}，当ξ>ξb时为小偏心受压构件")
+        SETTING_DOCUMENT.WriteLine("  当ξ≤ξb时为大偏压受压构建，取σ{\sub s}=f{\sub y}和σ{\sub p}=f{\sub py}，当ξ>ξb时为小偏心受压构件")
         SETTING_DOCUMENT.WriteLine("  式中：")
         SETTING_DOCUMENT.SetFont(New Font("Cambria Math", 12, FontStyle.Regular))
         SETTING_DOCUMENT.Write("  A{\sub s}")
@@ -945,7 +946,7 @@ Partial Public Class FrmReport
         SETTING_DOCUMENT.SetFont(New Font("Cambria Math", 12, FontStyle.Regular))
         SETTING_DOCUMENT.Write("  A{\sub s}")
         SETTING_DOCUMENT.SetFont(New Font("宋体", 12, FontStyle.Regular))
-        SETTING_DOCUMENT.Write("——纵向受拉钢筋的有效配筋率；")
+        SETTING_DOCUMENT.Write("——纵向受拉钢筋的截面面积（mm{\super 2}）；")
         SETTING_DOCUMENT.WriteLine("")
 
 
