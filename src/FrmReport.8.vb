@@ -91,8 +91,8 @@ Partial Public Class FrmReport
         TABLE(0, 0) = "梁"
         TABLE(0, 1) = "钢筋位置"
         TABLE(0, 2) = "弯矩设计值 M(kN.m/m)"
-        TABLE(0, 3) = "弯矩准永久值 M(kN.m/m)"
-        TABLE(0, 4) = "钢筋直径(mm)"
+        TABLE(0, 3) = "地震组合弯矩 M(kN.m/m)"
+        TABLE(0, 4) = "弯矩准永久值 M(kN.m/m)"
         TABLE(0, 5) = "钢筋数目 N"
         TABLE(0, 6) = "钢筋直径 D(mm)"
         TABLE(0, 7) = "抗弯承载能力设计值Mu (kN.m/m)"
@@ -209,6 +209,7 @@ Partial Public Class FrmReport
                     ' A chunk ends at the column before the one that pushes the running width past
                     ' 9000. A column that brings the sum to exactly 9000 still fits.
                     If twido > 9000 Then
+                        twido = twido - tablewides(i)
                         If (cols - 1 - i) < 2 Then
                             n1 = i - 1
                             Exit For
