@@ -230,7 +230,11 @@ Public Class FrmSlopeSolve
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ' Runs on the UI thread when the work ends, including after a cancel, so the message
         ' appears either way.
-        MsgBox("计算完毕", MsgBoxStyle.OkOnly, "边坡计算完毕")
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical, "边坡计算")
+        Else
+            MsgBox("计算完毕", MsgBoxStyle.OkOnly, "边坡计算完毕")
+        End If
         ProgressBar1.Visible = False
         cmdCumputing.Enabled = True
         Call EasyDB.RedrawAllShape()
@@ -290,6 +294,11 @@ Public Class FrmSlopeSolve
                 Call mySolpeSolve.WriteBeltResult(row.Item("CombinationID"), dtbeltresult, surfaceresult.Belts)
             Next
         Next
+        If Err.Number <> 0 Then
+            Dim solveError As Exception = Err.GetException()
+            On Error GoTo 0
+            Throw solveError
+        End If
 
     End Sub
 
@@ -298,7 +307,7 @@ Public Class FrmSlopeSolve
         ' CancelAsync only sets CancellationPending. The work stops only once code running in
         ' DoWork checks it.
         BackgroundWorker1.CancelAsync()
-        cmdCumputing.Enabled = True
+        cmdCumputing.Enabled = Not BackgroundWorker1.IsBusy
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
@@ -717,6 +726,7 @@ Public Class FrmSlopeSolve
 
 
             Dim myparameter = EsSLSolver.GetAreaByDxfFile(OpenFileDialog1.FileName)
+            If Err.Number <> 0 Then Exit Sub
 
             ' Existing nodes, areas and slope line are cleared first, so the import replaces them
             ' rather than merging.
@@ -1425,11 +1435,10 @@ Public Class FrmSlopeSolve
     Public Sub ChangedOrder(ByRef TempTable As Double(,), n As Integer, m As Integer, n_TempTable As Integer)
         ' Sorts rows 1..n_TempTable ascending by column n, and rows with equal column n by column
         ' m. Whole rows move together, from column 1 to the last. It is an exchange sort that
-        ' restarts after every swap. Row n_TempTable + 1 is also compared, so the array needs a
-        ' spare row.
+        ' restarts after every swap. Only rows 1..n_TempTable are compared.
         On Error Resume Next
         Dim i, J As Integer, X As Double
-50:     For i = 1 To n_TempTable
+50:     For i = 1 To n_TempTable - 1
             If TempTable(i, n) > TempTable(i + 1, n) Then
                 For J = 1 To TempTable.GetLength(1) - 1
                     X = TempTable(i, J)
@@ -1439,7 +1448,7 @@ Public Class FrmSlopeSolve
                 GoTo 50
             End If
         Next
-100:    For i = 1 To n_TempTable
+100:    For i = 1 To n_TempTable - 1
             If TempTable(i, n) = TempTable(i + 1, n) Then
                 If TempTable(i, m) > TempTable(i + 1, m) Then
                     For J = 1 To TempTable.GetLength(1) - 1
