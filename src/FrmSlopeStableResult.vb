@@ -118,8 +118,6 @@ Public Class FrmSlopeStableResult
         For k = 0 To mi - 1
             PlotList.DrawLine(SlopeLine(k, 0), SlopeLine(k, 1), SlopeLine(k, 2), SlopeLine(k, 3))
         Next
-        PlotList.TextFont = New Font("宋体", 8, FontStyle.Regular)
-        PlotList.Brush = New SolidBrush(Color.Black)
         For k = 0 To mk - 1
             PlotList.DrawText(mStr(k), mText(k, 1), mText(k, 2))
         Next
