@@ -72,7 +72,7 @@ Public Class FrmSoilAreaShow
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        On Error Resume Next
+        On Error GoTo ErrHandler
         Dim x1, y1, x2, y2, zoom As Double
 
         Dim slopexy(mydataset.Tables("SlopeNode").Rows.Count, 2) As Double
@@ -121,8 +121,12 @@ Public Class FrmSoilAreaShow
 
             Next
 
-        End If
+            Call Redraw()
 
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox(Err.Description)
     End Sub
 
 End Class
