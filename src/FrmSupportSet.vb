@@ -20,7 +20,7 @@ Public Class FrmSupportSet
         mydataset.Tables("Support").DefaultView.RowFilter = "ID>0 AND ID<100"
         ListSupport.DisplayMember = "Name"
         ListSupport.ValueMember = "ID"
-        ListSupport.SelectedIndex = 0
+        If ListSupport.Items.Count > 0 Then ListSupport.SelectedIndex = 0
 
     End Sub
 
@@ -60,7 +60,8 @@ Public Class FrmSupportSet
             Dim MyMax As Integer
             ' The new row's ID is still empty here, so the max covers only existing rows; IDs 1,
             ' 2, 5 give 6. A result of 100 or more is hidden by the list filter.
-            MyMax = mydataset.Tables("Support").Compute("max(ID)", "")
+            Dim MaxObj As Object = mydataset.Tables("Support").Compute("max(ID)", "")
+            MyMax = If(IsDBNull(MaxObj), 0, CInt(MaxObj))
             SupRow.Item("ID") = MyMax + 1
             SupRow.Item("Name") = TxtName.Text
         End If
