@@ -81,7 +81,7 @@ Public Class FrmViewset
             TkBNodeSupportScale.Value = Math.Log(.Item("NodeSupportScale")) / Math.Log(2) + 10
             TkBFoundationScale.Value = Math.Log(.Item("FoundationScale")) / Math.Log(2) + 10
             TkBLoadScale.Value = Math.Log(.Item("LoadScale")) / Math.Log(2) + 10
-            Dim t As Integer = Math.Log(.Item("ResultScale")) / Math.Log(2) + 10
+            Dim t As Integer = Math.Log(mydataset.Tables("ShowSetResult").Rows(0)("ResultScale")) / Math.Log(2) + 10
             ' Maximum is raised first, never below 20, so a stored result scale above 1024 still
             ' fits. A Value outside Minimum..Maximum raises an error, and under On Error Resume
             ' Next that line is then skipped.
