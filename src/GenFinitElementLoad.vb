@@ -304,7 +304,7 @@ Public Class GenFinitElementLoad
             Mz = -x * (u2 - P2y) + y * (u1 - P2x)
 
 
-            C.ID = p.LoadID
+            C.ID = p.PlaneID
             C.X = System.Math.Round(P2x, 2)
             C.Y = System.Math.Round(P2y, 2)
             C.Z = System.Math.Round(P2z, 2)
