@@ -62,7 +62,6 @@ Partial Public Class MainForm
         EasyDB.StructureKit.StructureLoadAndResult.ViewLabel.Labels.Add(LabeLoadName)
         EasyDB.StructureKit.StructureLoadAndResult.ViewLabel.Labels.Add(LabelResult)
         EasyDB.StructureKit.GetWindow().ViewSet.ViewLabel = EasyDB.StructureKit.StructureLoadAndResult.ViewLabel
-        AddHandler Easy.View.EsViewSet.WindowEndSelect, AddressOf WindowEndSelect
         AssociateFile()
         RadModel.Checked = True
         ' Set last, so it is True only once all setup above has run.
