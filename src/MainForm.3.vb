@@ -91,8 +91,9 @@ Partial Public Class MainForm
         ElseIf iret = MsgBoxResult.Cancel Then
             Exit Sub
         End If
-        ' The title marks the project as unsaved. The earlier FileName is still kept, so the next
-        ' Save writes to it without a dialog.
+        ' The title marks the project as unsaved. The earlier FileName is cleared, so the next
+        ' Save asks for a path.
+        FileName = ""
         Me.Text = "示例桶式基础防波堤BIM设计软件 V1.0[未保存]"
         StructureKit.NewStructure()
         BuildDesignTable()
