@@ -210,7 +210,9 @@ Public Class Plot
 
             B(3).X = x
             B(3).Y = height - Y
-            Graph.FillPolygon(New SolidBrush(Color.FromArgb(R, G, B0)), B)
+            Dim bandBrush As New SolidBrush(Color.FromArgb(R, G, B0))
+            Graph.FillPolygon(bandBrush, B)
+            bandBrush.Dispose()
             ' The label goes at the band's top-right corner.
             If digit = 2 Then
                 Graph.DrawString(Format(Data, "0.00"), mFont, mBrush, B(1).X, B(1).Y)
