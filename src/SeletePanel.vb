@@ -209,7 +209,7 @@ Public Class SeletePanel
             Else
                 Me.GroupBox1.Visible = True
                 Me.GroupBox1.Height = 145
-                ListView1.Height = GroupBox1.Top - 15
+                ListView1.Height = GroupBox1.Top - ListView1.Top - 15
             End If
 
         End Set
