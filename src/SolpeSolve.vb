@@ -170,6 +170,11 @@ Class SolpeSolve
         Dim WaterLineParameter = SolveParameter.WaterLineParameter
         With WaterLineParameter
             Dim Rows() = mydataset.Tables("WaterLevel").Select("ID=" & WaterLevelID)
+            If Rows.Length = 0 Then
+                .HasWater = False
+                SolveParameter.WaterLineParameter = WaterLineParameter
+                Exit Sub
+            End If
             Dim Level As Double = Rows(0).Item("WaterLevel") '地下水埋深
             Dim UpLevel As Double '计算上游侧地下水位
             If Rows.Length > 0 Then
