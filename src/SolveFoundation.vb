@@ -72,8 +72,8 @@ Class SolveFoundation
                     pileParameter.PullResistanceCoeffcient = 2
                     pileParameter.PullSelfWeightResistanceCoeffcient = 1
 
-                    pileParameter.PressureAdjustCoeffcient = mydataset.Tables("WallAnalyseParameter").Rows(0).Item("PileBearingStableCoeff2")
-                    pileParameter.SeismicPressureAdjustCoeffcient = mydataset.Tables("WallAnalyseParameter").Rows(0).Item("PileBearingStableCoeff1")
+                    pileParameter.PressureAdjustCoeffcient = mydataset.Tables("WallAnalyseParameter").Rows(0).Item("PileBearingStableCoeff1")
+                    pileParameter.SeismicPressureAdjustCoeffcient = mydataset.Tables("WallAnalyseParameter").Rows(0).Item("PileBearingStableCoeff2")
 
                     Dim rows = mydataset.Tables("DesignLoadCombinationList").Select("ID=4 and StableCombination<>0")
                     For Each row In rows
