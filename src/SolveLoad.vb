@@ -292,8 +292,8 @@ Friend Class SolveLoad
             Next
             For Each UPuniformForce As EsTLPressure In lresult.UPUniformForces
 
-                row = UPuniformLoadTable.Rows.Add
                 If UPuniformForce.Py1 <> 0 Then
+                    row = UPuniformLoadTable.Rows.Add
                     row("ID") = lresult.LoadID
                     row("x1") = Math.Round(UPuniformForce.x1, 2)
                     row("x2") = Math.Round(UPuniformForce.x2, 2)
