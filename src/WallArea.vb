@@ -577,7 +577,7 @@ Public Class WallArea
                     tmpLayer = New EasyTool.EsTLSoilLayer
                     tmpLayer.ID = ID
                     tmpLayer.Soil = Soils.Item(dr("SoilID"))
-                    If i = 0 Then
+                    If tmpSoilLayers.Count = 0 Then
                         tmpLayer.UpLevel = oWallBack.UpLevel
                     Else
                         ' A layer never starts above the wall back up level.
@@ -912,7 +912,7 @@ Public Class WallArea
             ojBeamSection.Wz21 = dr("W")
             ojBeamSection.Wz22 = dr("W")
 
-            Dim ojBeamBearingCapcity As New Easy.Structure.EsBeamSectionBearingCapcityParameter
+            Dim ojBeamBearingCapcity As Easy.Structure.EsBeamSectionBearingCapcityParameter = ojBeamSection.BeamSectionBearingCapcity
             ojBeamBearingCapcity.CapcityCheckType = dr("SectionCheckType")
             ojBeamBearingCapcity.PreStressValue.SigmaPc = dr("phipc")
             ojBeamBearingCapcity.PreStressValue.Alphact = dr("phict")
@@ -1043,11 +1043,13 @@ Public Class WallArea
             Next
         Next
         i = 0
-        ' Pile rows are matched to Piles by position, so Piles must hold one entry per table
-        ' row in the same order. An index past the end raises an error that the handler skips.
+        ' Pile rows with nonzero L are matched to Piles by position, in the same order as
+        ' CreatePiles. An index past the end raises an error that the handler skips.
         For Each pileRow As DataRow In mydataset.Tables("pile").Rows
-            pileRow("embedDepth") = WallParamter.Piles.Item(i).EmbedDepth
-            i = i + 1
+            If pileRow("L") <> 0 Then
+                pileRow("embedDepth") = WallParamter.Piles.Item(i).EmbedDepth
+                i = i + 1
+            End If
 
         Next
 
