@@ -96,7 +96,7 @@ Public Class FrmLoad
         DbtableGroundUniformLoad.ColWidth(0) = 150 * MonitorScale
 
         DbtableGroundConcentrateLoad.Database = mydataset
-        DbtableGroundConcentrateLoad.Table("DesignTempLoad2.Name AS [荷载名称],x AS [x(m)],F AS [F(kN/m)]", "DesignTempLoad2", "DesignTempLoad2.ID=GroundUniformLoad.ID", "", "") = mydataset.Tables("GroundConcentrateLoad")
+        DbtableGroundConcentrateLoad.Table("DesignTempLoad2.Name AS [荷载名称],x AS [x(m)],F AS [F(kN/m)]", "DesignTempLoad2", "DesignTempLoad2.ID=GroundConcentrateLoad.ID", "", "") = mydataset.Tables("GroundConcentrateLoad")
         DbtableGroundConcentrateLoad.ColumnHeadersHeight = 45 * MonitorScale
         DbtableGroundConcentrateLoad.RowHeadersWidth = 25 * MonitorScale
         DbtableGroundConcentrateLoad.ColWidth(-1) = 80 * MonitorScale
