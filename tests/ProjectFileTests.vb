@@ -15,6 +15,8 @@ Public Class ProjectFileTests
 
             Answering(DialogResult.No, Sub() main.NewFile())
             Assert.NotEqual(10.25, CDbl(ds.Tables("WallCommon").Rows(0)("WaterWeight")))
+            ' 保存 on the new project asks for a path instead of writing over the project saved before.
+            Assert.True(ChoosingFile(CType(Member(main, "SaveFileDialog1"), FileDialog), Nothing, Sub() main.SaveFile()))
 
             main.OpenFile(file)
             Assert.Same(ds, EasyDB.StructureKit.GetData())

@@ -37,11 +37,14 @@ Public Class SettingsDialogTests
     End Sub
 
     <Fact>
-    Public Sub MaterialSetCloseAsksAndNoDiscardsTheEdit()
+    Public Sub MaterialSetCloseAsksCancelKeepsAndNoDiscardsTheEdit()
         Using main = StartMainForm()
             Dim f As New FrmmaterialSet With {.Mainformshow = main}
             f.Show()
             TypeCell(Find(Of DBTABLE)(f, "Dbtable2"), 1, "mu", 0.3)
+            Answering(DialogResult.Cancel, Sub() Click(f, "ButClose_Click"))
+            Assert.True(f.Visible)
+            Assert.Equal(0.3, CDbl(Row(EasyDB.StructureKit.GetData(), "material", "Name='C20'")("mu")))
             Dim asked = Answering(DialogResult.No, Sub() Click(f, "ButClose_Click"))
             f.Dispose()
             Assert.Contains("是否保存当前数据", asked.Single())
@@ -273,10 +276,28 @@ Public Class SettingsDialogTests
             ' The two turning corners get a linking bucket.
             Assert.Equal({24, 31}, rows.Where(Function(r) CBool(r("IsLinkAisleOrWavesPlate"))).Select(Function(r) CInt(r("Index"))).ToArray())
             Assert.Equal(-16.0, CDbl(rows(0)("DownBucketHeight")))
+
+            ' A second breakwater is laid out on its own: the first keeps its buckets and its two corners.
+            For Each y In {0, 100}
+                Dim node = ds.Tables("GroyneParameter").Rows.Add()
+                node("GroyneID") = 2
+                node("CornerID") = y \ 100 + 1
+                node("X") = 1000
+                node("Y") = y
+            Next
+            Click(f, "Button1_Click")
+            rows = ds.Tables("BucketArrayResult").Select("", "Index")
+            Assert.Equal(sample, rows.Where(Function(r) CInt(r("GroyneID")) = 1).Select(Function(r) CStr(r("Axis"))).ToArray())
+            Assert.Equal({24, 31}, rows.Where(Function(r) CBool(r("IsLinkAisleOrWavesPlate"))).Select(Function(r) CInt(r("Index"))).ToArray())
+            Assert.NotEmpty(rows.Where(Function(r) CInt(r("GroyneID")) = 2))
+
+            ' A bucket row deleted before 确定 is left out of the overlap check and of the saved layout.
+            rows.Last().Delete()
+            Dim kept = rows.Take(rows.Length - 1).Select(Function(r) CStr(r("Axis"))).ToArray()
             Dim asked = Answering(DialogResult.Yes, Sub() Click(f, "But_Ok_Click"))
             f.Dispose()
             Assert.Contains("是否保存修改内容", asked.Single())
-            Assert.Equal(sample, SavedAndReopened().Tables("BucketArrayResult").Select("", "Index").Select(Function(r) CStr(r("Axis"))).ToArray())
+            Assert.Equal(kept, SavedAndReopened().Tables("BucketArrayResult").Select("", "Index").Select(Function(r) CStr(r("Axis"))).ToArray())
         End Using
     End Sub
 
