@@ -42,7 +42,7 @@ Public Class FormSoilLayerParameterInput
     ''' <summary>
     ''' This closes without SaveData, so the excavation text boxes are not written back.
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_Close.Click
+    Private Sub But_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_Close.Click
         Me.Close()
     End Sub
 

@@ -15,7 +15,7 @@ Public Class FrmBasicParameter
     ''' Runs on every close, including after OK; errors are skipped, so a missing Mainformshow does
     ''' not stop the grids being cleared.
     ''' </summary>
-    Private Sub FrmStructure_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmBasicParameter_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
         EasyDB.CreateLoads()
         Mainformshow.Command_tree_Ini()
@@ -396,7 +396,7 @@ Public Class FrmBasicParameter
         End If
     End Sub
 
-    Private Sub TabControl1_TabIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
+    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         On Error Resume Next
         ' Runs when the user leaves the third tab (index 2); PreTabIndex still holds the page
         ' being left.

@@ -162,7 +162,7 @@ Public Class FrmLoad
         RedrawAllShape
     End Sub
 
-    Private Sub TabControl1_TabIndexChanged(sender As Object, e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         PreTableIndex = TabControl1.SelectedIndex
     End Sub
     ''' <summary>

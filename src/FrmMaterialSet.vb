@@ -54,7 +54,7 @@ Public Class FrmmaterialSet
         System.Windows.Forms.Help.ShowHelp(Me, Application.StartupPath & "\TSJCJGhelp.chm", HelpNavigator.Topic, "辅助功能.htm")
     End Sub
 
-    Private Sub FrmMaterialProperty_FormClosed(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmmaterialSet_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If mydataset.HasChanges Then
             ' Yes saves the edits, Cancel keeps the form open, and No discards the edits.
             Dim answer As MsgBoxResult = MsgBox("是否保存当前数据？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "是否保存")

@@ -16,7 +16,7 @@ Public Class FrmSlopeSolve
     ''' ComputeParameter runs before the grids are cleared. Mainformshow must be assigned before the
     ''' form closes, as this handler has no error trap.
     ''' </summary>
-    Private Sub FrmControlParameterow_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmSlopeSolve_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Call ComputeParameter()
         Dbtable_DesignLoadCombination.Clear()
         Dbtable_GroundLine.Clear()
@@ -25,7 +25,7 @@ Public Class FrmSlopeSolve
         Call Mainformshow.Command_tree_Ini()
     End Sub
 
-    Private Sub FrmControlParameterow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmSlopeSolve_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call ShowData()
     End Sub
 

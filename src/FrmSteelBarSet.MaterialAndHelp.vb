@@ -5,7 +5,7 @@ Imports EsTool
 Partial Public Class FrmSteelBarSet
     Inherits System.Windows.Forms.Form
 
-    Private Sub CboPlaneSteelbarmaterial_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSteelbarmaterial1.SelectedIndexChanged
+    Private Sub CboSteelbarmaterial1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboSteelbarmaterial1.SelectedIndexChanged
         ' Indexes follow the combo's item order; reordering its items changes which strength each
         ' grade fills in.
         Select Case CboSteelbarmaterial1.SelectedIndex

@@ -82,7 +82,7 @@ Public Class FrmSupportSet
 
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListSupport.SelectedIndexChanged
+    Private Sub ListSupport_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListSupport.SelectedIndexChanged
         On Error Resume Next
         showdata(ListSupport.SelectedValue)
     End Sub

@@ -31,7 +31,7 @@ Public Class Frm_ToolTowingForce
         CBO_XS.SelectedIndex = 0
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBO_XS.SelectedIndexChanged
+    Private Sub CBO_XS_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBO_XS.SelectedIndexChanged
         Select Case CBO_XS.SelectedIndex
             Case 0
                 k = 1
