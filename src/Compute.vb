@@ -1195,10 +1195,10 @@ Public Class Compute
 
     Sub GetPileMaxminCombinationEnvelopeValue()
         On Error Resume Next
-        Dim PlaneCount As Integer
-        PlaneCount = mydataset.Tables("pile").Rows.Count
+        Dim PileCount As Integer
+        PileCount = mydataset.Tables("pile").Rows.Count
 
-        If PlaneCount = 0 Then
+        If PileCount = 0 Then
             Exit Sub
         End If
 
@@ -1221,27 +1221,27 @@ Public Class Compute
 
         Dim LoadCombinationCount As Integer
         LoadCombinationCount = 5
-        Dim Ux_Min(LoadCombinationCount, PlaneCount) As Double
+        Dim Ux_Min(LoadCombinationCount, PileCount) As Double
 
-        Dim Ux_Max(LoadCombinationCount, PlaneCount) As Double
+        Dim Ux_Max(LoadCombinationCount, PileCount) As Double
 
-        Dim Fx_Min(LoadCombinationCount, PlaneCount) As Double
+        Dim Fx_Min(LoadCombinationCount, PileCount) As Double
 
-        Dim Fx_Max(LoadCombinationCount, PlaneCount) As Double
+        Dim Fx_Max(LoadCombinationCount, PileCount) As Double
 
-        Dim Fz_Min(LoadCombinationCount, PlaneCount) As Double
+        Dim Fz_Min(LoadCombinationCount, PileCount) As Double
 
-        Dim Fz_Max(LoadCombinationCount, PlaneCount) As Double
+        Dim Fz_Max(LoadCombinationCount, PileCount) As Double
 
-        Dim M_Max(LoadCombinationCount, PlaneCount) As Double
+        Dim M_Max(LoadCombinationCount, PileCount) As Double
 
-        Dim Py_Min(LoadCombinationCount, PlaneCount) As Double
+        Dim Py_Min(LoadCombinationCount, PileCount) As Double
 
-        Dim Py_Max(LoadCombinationCount, PlaneCount) As Double
+        Dim Py_Max(LoadCombinationCount, PileCount) As Double
 
-        Dim Sz_Min(LoadCombinationCount, PlaneCount) As Double
+        Dim Sz_Min(LoadCombinationCount, PileCount) As Double
 
-        Dim Sz_Max(LoadCombinationCount, PlaneCount) As Double
+        Dim Sz_Max(LoadCombinationCount, PileCount) As Double
 
         '计算各组合下的数据
         Dim dr As DataRow
@@ -1283,7 +1283,7 @@ Public Class Compute
         Dim PileID2 As Integer
         For CombinationTypeID = 1 To 5
             If HasLoadCombiantionType(CombinationTypeID) Then
-                For PileID2 = 1 To PlaneCount
+                For PileID2 = 1 To PileCount
                     dr = mytable.Rows.Add()
                     dr("CombinationID") = CombinationTypeID
                     dr("Pile") = PileID2
@@ -1317,10 +1317,10 @@ Public Class Compute
         ' that exist.
         maxLoadCombination = mydataset.Tables("DesignLoadCombination").Compute("max(ID)", "")
 
-        Dim PlaneCount As Integer
-        PlaneCount = mydataset.Tables("pile").Rows.Count
+        Dim PileCount As Integer
+        PileCount = mydataset.Tables("pile").Rows.Count
 
-        If PlaneCount = 0 Then
+        If PileCount = 0 Then
             Exit Sub
         End If
 
@@ -1361,17 +1361,17 @@ Public Class Compute
 
         ReDim HasCombination(maxLoadCombination)
 
-        Dim minUx(maxLoadCombination, PlaneCount) As Double
-        Dim maxUx(maxLoadCombination, PlaneCount) As Double
-        Dim minFx(maxLoadCombination, PlaneCount) As Double
-        Dim maxFx(maxLoadCombination, PlaneCount) As Double
-        Dim minFz(maxLoadCombination, PlaneCount) As Double
-        Dim maxFz(maxLoadCombination, PlaneCount) As Double
-        Dim maxS(maxLoadCombination, PlaneCount) As Double
-        Dim minS(maxLoadCombination, PlaneCount) As Double
-        Dim maxM(maxLoadCombination, PlaneCount) As Double
-        Dim minPy(maxLoadCombination, PlaneCount) As Double
-        Dim maxPy(maxLoadCombination, PlaneCount) As Double
+        Dim minUx(maxLoadCombination, PileCount) As Double
+        Dim maxUx(maxLoadCombination, PileCount) As Double
+        Dim minFx(maxLoadCombination, PileCount) As Double
+        Dim maxFx(maxLoadCombination, PileCount) As Double
+        Dim minFz(maxLoadCombination, PileCount) As Double
+        Dim maxFz(maxLoadCombination, PileCount) As Double
+        Dim maxS(maxLoadCombination, PileCount) As Double
+        Dim minS(maxLoadCombination, PileCount) As Double
+        Dim maxM(maxLoadCombination, PileCount) As Double
+        Dim minPy(maxLoadCombination, PileCount) As Double
+        Dim maxPy(maxLoadCombination, PileCount) As Double
 
         For Each dr In mydataset.Tables("DesignLoadCombination").Rows
             HasCombination(dr("ID")) = True
@@ -1425,7 +1425,7 @@ Public Class Compute
         mytable = mydataset.Tables("PileForceCombinationResult")
         For CombinationTypeID = 1 To maxLoadCombination
             If HasCombination(CombinationTypeID) Then
-                For PileID2 = 1 To PlaneCount
+                For PileID2 = 1 To PileCount
                     dr = mytable.Rows.Add()
                     dr("CombinationID") = CombinationTypeID
                     dr("Pile") = PileID2

@@ -555,8 +555,8 @@ Partial Public Class EasyDB
     Public Shared Function GetSoilLayers(ByVal mydataset As DataSet) As List(Of EsTLSoilLayer)
         Dim layers As New List(Of EsTLSoilLayer)
         Dim soils As Dictionary(Of Integer, EsTLSoil) = GetIDAndSoilParameters(mydataset)
-        ' The top of the first layer is StructureFrontUpLevel, despite the variable name.
-        Dim WallDownLevel As Double = mydataset.Tables("WallCommon").Rows(0).Item("StructureFrontUpLevel")
+        ' The top of the first layer is StructureFrontUpLevel.
+        Dim FrontUpLevel As Double = mydataset.Tables("WallCommon").Rows(0).Item("StructureFrontUpLevel")
         '添加每层土信息
         For Each dr As DataRow In mydataset.Tables("UnderWallSoilLayer").Rows
             Dim newLayer As New EsTLSoilLayer
@@ -565,7 +565,7 @@ Partial Public Class EasyDB
             If layers.Count > 0 Then
                 newLayer.UpLevel = layers(layers.Count - 1).DownLevel
             Else
-                newLayer.UpLevel = WallDownLevel
+                newLayer.UpLevel = FrontUpLevel
             End If
             newLayer.DownLevel = dr.Item("DownLevel")
             layers.Add(newLayer)

@@ -10,12 +10,12 @@ Public Class FrmForceCombinationResult
 
   Private Sub FrmForceCombinationResult_Load(sender As Object, e As EventArgs) Handles Me.Load
     mydataset = StructureKit.GetData
-    Dim SupportsType As String() = New String(4) {"承载能力极限状态持久组合", "承载能力极限状态短暂组合", "承载能力极限状态地震组合",
+    Dim CombinationNames As String() = New String(4) {"承载能力极限状态持久组合", "承载能力极限状态短暂组合", "承载能力极限状态地震组合",
     "正常使用极限状态标准组合", "正常使用极限状态准永久组合"}
 
     CboCombination.Items.Clear()
     For I As Integer = 0 To 4
-      CboCombination.Items.Add(SupportsType(I))
+      CboCombination.Items.Add(CombinationNames(I))
     Next
     ' Setting the index raises CboCombination_SelectedIndexChanged, which fills CboLoads and both
     ' tables, so mydataset must be loaded first.

@@ -186,7 +186,7 @@ Partial Public Class FrmReport
         ' 2,2,3,3,2 give {0:2, 1:3, 2:2}, and layer 2 then gets two tables. Leading rows with ID 0
         ' are skipped.
         Dim SoilIDDic As New Dictionary(Of Integer, Integer) '土层ID
-        Dim SoilP_Max_Len As Integer = 0 '土层p数据最大长度
+        Dim SoilPointCount As Integer = 0 '当前土层p数据点数
         SoilIDDic.Add(0, 0)
         For Each dr As DataRow In mydataset.Tables("SoilEP").Rows
             If SoilIDDic(0) = 0 And dr("ID") <> 0 Then
@@ -199,21 +199,21 @@ Partial Public Class FrmReport
         ' is written. The caption above is printed regardless.
         If SoilIDDic(0) <> 0 Then
             For i = 0 To SoilIDDic.Count - 1
-                ' Despite its name, this holds the point count of the current layer only. The
+                ' This holds the point count of the current layer only. The
                 ' table has two rows and count+2 columns: column 0 holds the layer name, column 1
                 ' the P and e labels, and the points start at column 2. Four points fill columns 0
                 ' to 5, so 6 columns are passed to inset_a_table below.
-                SoilP_Max_Len = mydataset.Tables("SoilEP").Select("ID=" & SoilIDDic(i)).Count
-                ReDim TABLE(1, SoilP_Max_Len + 1)
+                SoilPointCount = mydataset.Tables("SoilEP").Select("ID=" & SoilIDDic(i)).Count
+                ReDim TABLE(1, SoilPointCount + 1)
                 TABLE(0, 0) = "土层名称"
                 TABLE(1, 0) = "土层名称"
                 TABLE(0, 1) = "P(kPa)"
                 TABLE(1, 1) = "孔隙比e"
                 ' The width array has count+2 entries, one per column: 1500 for the name column
                 ' and 1000 for the rest.
-                ReDim tablewides(SoilP_Max_Len + 1)
+                ReDim tablewides(SoilPointCount + 1)
                 tablewides(0) = 1500
-                For iP = 1 To SoilP_Max_Len + 1
+                For iP = 1 To SoilPointCount + 1
                     tablewides(iP) = 1000
                 Next
                 Dim colIndex As Integer = 1
@@ -229,7 +229,7 @@ Partial Public Class FrmReport
                     TABLE(1, colIndex) = dr_soil_ep.Item("e")
                 Next
                 SETTING_DOCUMENT.SetFont(New Font("宋体", 12, Drawing.FontStyle.Regular))
-                inset_a_table(SETTING_DOCUMENT, TABLE, SoilP_Max_Len + 2, 2, tablewides)
+                inset_a_table(SETTING_DOCUMENT, TABLE, SoilPointCount + 2, 2, tablewides)
             Next
 
         End If

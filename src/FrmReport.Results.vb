@@ -187,17 +187,17 @@ Partial Public Class FrmReport
 
 
         Dim I As Integer = 0
-        For Each Thetable In mydataset.Tables("OvertureStableResult").Rows
+        For Each therow In mydataset.Tables("OvertureStableResult").Rows
             I += 1
             ' No filter here: every CombinationID must be a key of DesignLoadCombinationNames,
             ' otherwise the indexer throws KeyNotFoundException.
-            TABLE(I, 0) = DesignLoadCombinationNames(Thetable("CombinationID"))
-            TABLE(I, 1) = Thetable("Mo")
-            TABLE(I, 2) = Thetable("Mr")
-            TABLE(I, 3) = Thetable("ResistanceCoeff")
+            TABLE(I, 0) = DesignLoadCombinationNames(therow("CombinationID"))
+            TABLE(I, 1) = therow("Mo")
+            TABLE(I, 2) = therow("Mr")
+            TABLE(I, 3) = therow("ResistanceCoeff")
             ' IsoK is converted late-bound to Boolean; a DBNull value throws
             ' InvalidCastException rather than printing 否.
-            TABLE(I, 4) = If(Thetable("IsoK"), "是", "否")
+            TABLE(I, 4) = If(therow("IsoK"), "是", "否")
         Next
         SETTING_DOCUMENT.SetFont(New Font("宋体", 10, FontStyle.Regular))
         inset_a_table(SETTING_DOCUMENT, TABLE, 5, I + 1, tablewides, 0, Nothing)
@@ -227,13 +227,13 @@ Partial Public Class FrmReport
 
 
         I = 0
-        For Each Thetable In mydataset.Tables("SlideStableResult").Rows
+        For Each therow In mydataset.Tables("SlideStableResult").Rows
             I += 1
-            TABLE(I, 0) = DesignLoadCombinationNames(Thetable("CombinationID"))
-            TABLE(I, 1) = Thetable("Fs")
-            TABLE(I, 2) = Thetable("Fr")
-            TABLE(I, 3) = Thetable("ResistanceCoeff")
-            TABLE(I, 4) = If(Thetable("IsoK"), "是", "否")
+            TABLE(I, 0) = DesignLoadCombinationNames(therow("CombinationID"))
+            TABLE(I, 1) = therow("Fs")
+            TABLE(I, 2) = therow("Fr")
+            TABLE(I, 3) = therow("ResistanceCoeff")
+            TABLE(I, 4) = If(therow("IsoK"), "是", "否")
         Next
         SETTING_DOCUMENT.SetFont(New Font("宋体", 10, FontStyle.Regular))
         inset_a_table(SETTING_DOCUMENT, TABLE, 5, I + 1, tablewides, 0, Nothing)
@@ -275,14 +275,14 @@ Partial Public Class FrmReport
 
 
         Dim I As Integer = 0
-        For Each thetable In mydataset.Tables("SeidimentResult").Rows
+        For Each therow In mydataset.Tables("SeidimentResult").Rows
             I += 1
-            TABLE(I, 0) = DesignLoadCombinationNames(thetable("CombinationID"))
-            TABLE(I, 1) = thetable("Sigma1")
-            TABLE(I, 2) = thetable("Sigma2")
-            TABLE(I, 3) = thetable("Sums1")
-            TABLE(I, 4) = thetable("Sums2")
-            TABLE(I, 5) = If(thetable("IsoK"), "是", "否")
+            TABLE(I, 0) = DesignLoadCombinationNames(therow("CombinationID"))
+            TABLE(I, 1) = therow("Sigma1")
+            TABLE(I, 2) = therow("Sigma2")
+            TABLE(I, 3) = therow("Sums1")
+            TABLE(I, 4) = therow("Sums2")
+            TABLE(I, 5) = If(therow("IsoK"), "是", "否")
         Next
         SETTING_DOCUMENT.SetFont(New Font("宋体", 10, FontStyle.Regular))
         inset_a_table(SETTING_DOCUMENT, TABLE, 6, I + 1, tablewides, 0, Nothing)
@@ -328,21 +328,21 @@ Partial Public Class FrmReport
         Next
 
         Dim I As Integer = 0
-        For Each thetable In mydataset.Tables("FoundationResult").Rows
+        For Each therow In mydataset.Tables("FoundationResult").Rows
 
             ' Combinations without a name are dropped from this table, unlike in the
             ' overturning, sliding and settlement tables.
-            If DesignLoadCombinationNames.ContainsKey(thetable("CombinationID")) = True Then
+            If DesignLoadCombinationNames.ContainsKey(therow("CombinationID")) = True Then
                 I += 1
-                TABLE(I, 0) = DesignLoadCombinationNames(thetable("CombinationID"))
-                TABLE(I, 1) = thetable("M")
-                TABLE(I, 2) = thetable("Fv")
-                TABLE(I, 3) = thetable("Fh")
-                TABLE(I, 4) = thetable("Sigma1")
-                TABLE(I, 5) = thetable("Sigma2")
-                TABLE(I, 6) = thetable("Vd")
-                TABLE(I, 7) = thetable("fd")
-                TABLE(I, 8) = If(thetable("IsoK"), "是", "否")
+                TABLE(I, 0) = DesignLoadCombinationNames(therow("CombinationID"))
+                TABLE(I, 1) = therow("M")
+                TABLE(I, 2) = therow("Fv")
+                TABLE(I, 3) = therow("Fh")
+                TABLE(I, 4) = therow("Sigma1")
+                TABLE(I, 5) = therow("Sigma2")
+                TABLE(I, 6) = therow("Vd")
+                TABLE(I, 7) = therow("fd")
+                TABLE(I, 8) = If(therow("IsoK"), "是", "否")
             End If
         Next
         SETTING_DOCUMENT.SetFont(New Font("宋体", 10, FontStyle.Regular))

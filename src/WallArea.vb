@@ -539,7 +539,7 @@ Public Class WallArea
 
         '墙后坡面设置
         Dim DownLevel As Double = Areas.Item(Areas.Count - 1).GetDownlevel()
-        Dim UpPointX As Double = Areas.Item(Areas.Count - 1).ConnerPoint.DownRightPoint.x
+        Dim DownRightX As Double = Areas.Item(Areas.Count - 1).ConnerPoint.DownRightPoint.x
         Dim dr As DataRow = mydataset.Tables("FillSoil").Rows.Item(0)
         oWallBack.WithGradientGround = dr("UseGradientGround")
         oWallBack.DH = dr("GroundDh")
@@ -553,7 +553,7 @@ Public Class WallArea
         oWallBack.PrismUpLevel = dr("PrismUpLevel")
         ' This is measured from the lower right corner of the last area. Example: Prismx 15
         ' with corner x 6 gives 9.
-        oWallBack.PrismL = dr("Prismx") - UpPointX
+        oWallBack.PrismL = dr("Prismx") - DownRightX
         oWallBack.PrismGradient = dr("PrismGradient")
         oWallBack.DigSlopeGradient = dr("DigGradient")
         oWallBack.PrismSoil = Soils.Item(dr("PrismSoilID"))
