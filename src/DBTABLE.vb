@@ -871,7 +871,7 @@ Public Class DBTABLE
             ' 6. Clauses are split on "and" and column names are compared as written, so a name
             ' only matches when no spaces surround it.
             TempRowsTitles = Split(datatable1.DefaultView.RowFilter, "and")
-            For k = 0 To CType(TempRowsTitles.Length, Integer) - 1
+            For k = 0 To TempRowsTitles.Length - 1
                 Dim j As Integer
                 For j = 0 To DataGridView1.Columns.Count - 1
                     If Split(TempRowsTitles(k), "=").Length > 1 Then

@@ -65,7 +65,6 @@ Partial Public Class EasyDB
         Dim dbrow As DataRow
         Dim SoilColumns As New List(Of Easy.EasyTool.EsTLSoilColumn)
         Dim MATERIALS As New List(Of String)
-        Dim MESHES As New List(Of Easy.EasyTool.EsTLLayerMesh)
         For Each dbrow In mydataset.Tables("SoilLayerParameter").Rows
             '迭代其每行，如果含有，则增加
             Dim ss() As String = Strings.Split(dbrow("Layers").replace("；", ";").replace("，", ","), ";")

@@ -467,8 +467,7 @@ Partial Public Class EasyDB
         ' Consecutive points are joined in stored order, and the last point is not joined back to
         ' the first. A curve with fewer than two points draws no line.
         For i = 1 To Curve.Values.Count - 1
-            Dim Index = i - 1
-            Dim Row1 = Curve.Values(Index)
+            Dim Row1 = Curve.Values(i - 1)
             Dim Row2 = Curve.Values(i)
             P.DrawLine(Row1.V1, Row1.V2, Row2.V1, Row2.V2)
         Next

@@ -53,7 +53,6 @@ Partial Public Class EasyDB
     ''' It then calls ClearLoads so the load combinations only point at loads that still exist.
     ''' </summary>
     Public Shared Sub CreateLoads()
-        Dim StructureKit As EasyStructureKit = EasyDB.StructureKit
         Dim tbDataSet As System.Data.DataSet = StructureKit.GetData
 
         Dim tb_Wall As DataRow
@@ -445,9 +444,6 @@ Partial Public Class EasyDB
     ''' <remarks>
     ''' </remarks>
     Public Shared Sub ClearLoads()
-        Dim StructureKit As EasyStructureKit = EasyDB.StructureKit
-
-
         Dim tbDataSet As System.Data.DataSet = StructureKit.GetData
 
         Dim tablelist As New List(Of DataRow)

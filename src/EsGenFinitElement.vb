@@ -54,10 +54,8 @@ Class EsWallGlueStructure
         ' One face section per plane, with ID = AreaID. Two planes sharing an AreaID yield two
         ' sections with the same ID.
         For Each myTLPlane As Easy.EasyTool.EsTLPlane In PlaneStructure.Planes
-            Dim myid As Integer
-            myid = myTLPlane.AreaID
             myPlateSection = New Easy.Structure.EsFaceSection
-            myPlateSection.ID = myid
+            myPlateSection.ID = myTLPlane.AreaID
             myPlateSection.Name = myTLPlane.Name
             myPlateSection.MaterialID = PlaneStructure.Material.ID
             myPlateSection.FoundationType = myTLPlane.Foundation.Type
@@ -97,8 +95,6 @@ Class EsWallGlueStructure
             ' from PlaneStructure.Nodes.
             myBeam.N1 = TLBeam.P1.ID
             myBeam.N2 = TLBeam.P2.ID
-            Dim myN1 As Integer = myBeam.N1
-            Dim myN1p As Integer = myBeam.N2
             Beams.Add(myBeam)
         Next
         For Each TLPoint As Easy.EasyTool.EsTLPoint In PlaneStructure.Nodes

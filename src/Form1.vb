@@ -35,11 +35,9 @@ Partial Public Class MainForm
         ' Click carries no coordinates.
         ClickNode = COMMAND_TREE.GetNodeAt(COMMAND_TREE.PointToClient(Cursor.Position))
         If IsNothing(ClickNode) = False Then
-            Dim b As New Rectangle
-            b = ClickNode.Bounds
             ' GetNodeAt matches anywhere on the node's row, but Bounds covers only the label. This
             ' check means a click on blank space beside a label does nothing.
-            If b.Contains(COMMAND_TREE.PointToClient(Cursor.Position)) = True Then
+            If ClickNode.Bounds.Contains(COMMAND_TREE.PointToClient(Cursor.Position)) = True Then
                 For Each J As TreeNodeform In Trees
                     ' Entries are matched by displayed text. Option Compare Text makes this
                     ' comparison case-insensitive, and with duplicate texts only the first entry

@@ -61,7 +61,7 @@ Public Class FrmSteelBarResult
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         ' The help file is looked for in the folder the program started from.
-        Help.ShowHelp(CType(Me, Control), Application.StartupPath & "\TSJCJGhelp.chm", HelpNavigator.Topic, "计算结果.htm")
+        Help.ShowHelp(Me, Application.StartupPath & "\TSJCJGhelp.chm", HelpNavigator.Topic, "计算结果.htm")
     End Sub
 
 End Class

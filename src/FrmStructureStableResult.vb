@@ -54,6 +54,6 @@ Public Class FrmStructureStableResult
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         ' The help file must sit beside the executable.
-        Help.ShowHelp(CType(Me, Form), Application.StartupPath & "\TSJCJGhelp.chm", HelpNavigator.Topic, "计算结果.htm")
+        Help.ShowHelp(Me, Application.StartupPath & "\TSJCJGhelp.chm", HelpNavigator.Topic, "计算结果.htm")
     End Sub
 End Class

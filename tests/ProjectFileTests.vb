@@ -46,7 +46,7 @@ Public Class ProjectFileTests
                 OfType(Of ToolStripMenuItem)().First().DropDownItems.Cast(Of ToolStripItem)().
                 Where(Function(i) i.Name.StartsWith("Menufile") AndAlso i.Available).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray()
             Assert.Equal({"1." & a, "2." & b}, first)
-            Run(main, "Open_Click", CType(Member(main, "Menufile1"), Object), EventArgs.Empty)
+            Run(main, "Open_Click", Member(main, "Menufile1"), EventArgs.Empty)
             Assert.Equal(a, EasyDB.StructureKit.StructureData.FileName)
         End Using
     End Sub
