@@ -446,7 +446,7 @@ Public Class FrmLoad
                                 Row("WaterLevel") = WaterRow("id")
                                 Row("LoadType") = LoadType.MoorLoad
                                 Row("IsDeadLoad") = False
-                                Row("IsSeismicLoad") = -1
+                                Row("IsSeismicLoad") = ForAndBack.Back
                                 ' Levels 1 and 4 (the extreme high and low levels) use 1.25, and
                                 ' the design levels use 1.35.
                                 If WaterRow("id") = 1 Or WaterRow("id") = 4 Then
@@ -463,7 +463,7 @@ Public Class FrmLoad
                                     Row("WaterLevel") = WaterRow("id")
                                     Row("LoadType") = LoadType.MoorLoad
                                     Row("IsDeadLoad") = False
-                                    Row("IsSeismicLoad") = 1
+                                    Row("IsSeismicLoad") = ForAndBack.Forword
                                     If WaterRow("id") = 1 Or WaterRow("id") = 4 Then
                                         Row("LoadCoeff") = 1.25
                                         Row("LoadStableCoeff") = 1.25

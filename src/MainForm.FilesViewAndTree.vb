@@ -55,7 +55,7 @@ Partial Public Class MainForm
         On Error Resume Next
 
         Dim iret As Object
-        iret = MsgBox("是否保存当前数据？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore, "是否保存")
+        iret = MsgBox("是否保存当前数据？", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "是否保存")
         ' With Cancel, e.Cancel keeps the form open. The handler removal and view detach below are
         ' also skipped, so the view stays attached.
         If iret = MsgBoxResult.Yes Then
@@ -85,7 +85,7 @@ Partial Public Class MainForm
         On Error Resume Next
 
         Dim iret As Object
-        iret = MsgBox("是否保存当前数据？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore, "是否保存")
+        iret = MsgBox("是否保存当前数据？", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "是否保存")
         If iret = MsgBoxResult.Yes Then
             SaveFile()
         ElseIf iret = MsgBoxResult.Cancel Then
@@ -161,7 +161,7 @@ Partial Public Class MainForm
         StructureKit.StructureLoadAndResult.ViewLabel.HideLabel()
         If FileName <> "" Then
             Dim txt As Object
-            txt = MsgBox("是否保存对 " & FileName & " 的更改", MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore, "是否保存")
+            txt = MsgBox("是否保存对 " & FileName & " 的更改", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "是否保存")
             If txt = MsgBoxResult.Yes Then
                 SaveFile()
             ElseIf txt = MsgBoxResult.Cancel Then
