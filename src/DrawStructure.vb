@@ -147,10 +147,9 @@ Friend Class DrawStructure
         For Each WallSoil In WallParamter.WallBackSoils
             Dim Lstep = 0.5
             ' Hatch lines are spread evenly over the band, about 0.5 apart, with at least 2
-            ' intervals. For example, x1 = 0 and x2 = 3
-            ' give nL = 6 and seven lines at x = 0, 0.5, …, 3. Each line runs from the lower edge
-            ' (y1 to y2) to the upper edge (y3 to y4), with both edges interpolated over the same
-            ' nL.
+            ' intervals. For example, x1 = 0 and x2 = 3 give nL = 6 and seven lines at x = 0, 0.5,
+            ' …, 3. Each line runs from the lower edge (y1 to y2) to the upper edge (y3 to y4), with
+            ' both edges interpolated over the same nL.
             Dim nL As Integer = Math.Max((WallSoil.x2 - WallSoil.x1) / Lstep, 2)
             Lstep = (WallSoil.x2 - WallSoil.x1) / nL
             Dim StepL As Double = (WallSoil.y2 - WallSoil.y1) / nL

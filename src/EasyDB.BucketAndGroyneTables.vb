@@ -7,7 +7,7 @@ Partial Public Class EasyDB
         '创建圆桶参数表
         Dim table As New System.Data.DataTable("BucketParameter")
         ' This table holds one row of default bucket dimensions, soil settings and drilling
-        ' settings, and every column below is assigned on that row. Each of the seven tables in
+        ' settings, and every column below is assigned on that row. Each of the eight tables in
         ' this method is built, filled and added to StructureKit.GetData.Tables before the next
         ' one starts. An exception part way through therefore leaves the earlier tables already
         ' added.

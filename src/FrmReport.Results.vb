@@ -321,7 +321,7 @@ Partial Public Class FrmReport
         TABLE(0, 8) = "是否满足要求"
         '获取表格宽度。
         ReDim tablewides(8)
-        ' The widths total 2000 + 8 × 1000 = 10000, the widest table in the report.
+        ' The widths total 2000 + 8 × 1000 = 10000.
         tablewides(0) = 2000
         For jcolumn As Integer = 1 To 8
             tablewides(jcolumn) = 1000

@@ -47,7 +47,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private MenuFileList(6) As ToolStripMenuItem
     ''' <summary>
-    ''' Combination_Name is also Nothing until assigned, so check it before reading its length or
+    ''' Combination_Name is Nothing until assigned, so check it before reading its length or
     ''' its items.
     ''' </summary>
     Private Combination_Name() As String

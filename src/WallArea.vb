@@ -529,8 +529,8 @@ Public Class WallArea
         Return tmpWall
     End Function
     ''' <summary>
-    ''' Builds the backfill model. Slope and prism inputs come from the FillSoil row, and the
-    ''' level and layer choice come from WallCommon.
+    ''' Builds the backfill model. Slope and prism inputs and the layer choice come from the
+    ''' FillSoil row, and the level comes from WallCommon.
     ''' </summary>
     Public Function CreateWallBack() As EasyTool.RetainingWallStructure.EsTLWallBack
         On Error Resume Next

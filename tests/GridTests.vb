@@ -120,9 +120,9 @@ Public Class GridTests
             Dim grid As New DBTABLE With {.Dock = DockStyle.Fill}
             form.Controls.Add(grid)
             form.Show()
-            ' Names in another case, a prefix naming no joined table (FrmLoad.vb:80), an unqualified
-            ' column that only a joined table has, and a mapping that names the bound table otherwise
-            ' (FrmLoad.vb:98, FrmForceEnvelopeResult.vb:33). Filter and order carry the table prefix.
+            ' Names in another case, a prefix naming no joined table (FrmLoad's Load.Name), an
+            ' unqualified column that only a joined table has, and a mapping whose other side names
+            ' another table. Filter and order carry the table prefix.
             grid.Table("plate.name As [编号],Load.ID As [序号],Title As [类型],YesNo1.Type As [开孔]", "PlateType, YesNO1",
                        "PlateType.ID=Plate.TypeID AND YesNO1.OK=OtherTable.WithHoll", "Plate.Name", "Plate.ID>=1") = plate
             Dim titles = Enumerable.Range(0, 4).Select(Function(i) String.Join(";", Enumerable.Range(1, 5).Select(Function(k) grid.TITLES(i, k))))
