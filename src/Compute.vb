@@ -1407,7 +1407,7 @@ Public Class Compute
                 ' The minimum stress sums the smaller of each pair: Sy -10 and -12 with Sz -3 and
                 ' -5 give -17.
                 MinSy = Math.Min(MinSy1, MinSy2) + Math.Min(MinSz1, MinSz2)
-                MaxSy = Math.Max(MaxSy1, MaxSy2) + Math.Min(MaxSz1, MaxSz2)
+                MaxSy = Math.Max(MaxSy1, MaxSy2) + Math.Max(MaxSz1, MaxSz2)
 
 
                 ' Resultant of the larger absolute My and Mz, rounded to two places: My 3 and Mz 4
@@ -1574,7 +1574,7 @@ Public Class Compute
                     M_Bearing.BearingMoment = Math.Max(M_Bearing.BearingMoment, Math.Abs(dr("M")))
 
                     S_Bearing.BearingS = Math.Max(S_Bearing.BearingS, dr.Item("S"))
-                    tempQ.BearingShearForce = Math.Max(M_Bearing.BearingMoment, Math.Abs(dr("Q")))
+                    tempQ.BearingShearForce = Math.Max(tempQ.BearingShearForce, Math.Abs(dr("Q")))
                 Next
 
 
@@ -1585,7 +1585,7 @@ Public Class Compute
                 If mytable2.Length > 0 Then
                     M_Bearing.SeismicMoment = Math.Abs(mytable2(0)("M"))
                     S_Bearing.SeismicS = Math.Max(S_Bearing.SeismicS, mytable2(0)("S"))
-                    tempQ.SeismicShearForce = Math.Max(M_Bearing.SeismicMoment, Math.Abs(mytable2(0)("Q")))
+                    tempQ.SeismicShearForce = Math.Max(tempQ.SeismicShearForce, Math.Abs(mytable2(0)("Q")))
                 End If
 
 
@@ -2157,9 +2157,7 @@ Public Class Compute
         Dim SminUsing As Double
 
         Dim PileBearingOk As Boolean
-        PileBearingOk = True
         Dim PileUsingOk As Boolean
-        PileUsingOk = True
 
         SteelBarDataTable = mydataset.Tables("PileSteelBarResult")
         pileSectionCheck = mydataset.Tables("PileSectionCheckResult")
@@ -2172,6 +2170,8 @@ Public Class Compute
         Dim maxW As Double
 
         For Each PileR As Object In mydataset.Tables("pile").Rows
+            PileBearingOk = True
+            PileUsingOk = True
             '计算墙帽梁配筋
             myPileType = mydataset.Tables("pilesection").Select("ID=" & PileR("sectionID"))(0).Item("SectionCheckType")
             If myPileType = 1 Then
@@ -2179,7 +2179,7 @@ Public Class Compute
                 TempDRArray = mydataset.Tables("ResultOfColumnSteelBar").Select("GroupID=" & PileR("ID") + 100000)
                 If TempDRArray.Length = 0 Then
                 Else
-                    maxW = mydataset.Tables("ResultOfColumnSteelBar").Compute("max(CrackWidth)", "GroupID=" & PileR("ID") + 10000)
+                    maxW = mydataset.Tables("ResultOfColumnSteelBar").Compute("max(CrackWidth)", "GroupID=" & PileR("ID") + 100000)
                     TempR = TempDRArray(0)
                     '记录承载能力极限状态的结果
                     DR = SteelBarDataTable.Rows.Add()
@@ -2283,6 +2283,18 @@ Public Class Compute
             ByRef SmaxUsing As Double, ByRef SminUsing As Double)
 
         On Error Resume Next
+        MBearing = 0
+        QBearing = 0
+        NmaxBearing = 0
+        NminBearing = 0
+        SmaxBearing = 0
+        SminBearing = 0
+        MUsing = 0
+        QUsing = 0
+        NmaxUsing = 0
+        NminUsing = 0
+        SmaxUsing = 0
+        SminUsing = 0
 
 
         '求解竖轴Mg
@@ -2301,22 +2313,22 @@ Public Class Compute
                 If item.BeamData.Field(Of Integer)("GroupID") = GroupID Then
                     '标准、基本取值
                     If item.MgData.Field(Of Integer)("CombinationType") <= 4 Then
-                        MBearing = Math.Max(MBearing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxMy")), Math.Abs(item.MgData.Field(Of Double)("MaxMy"))))
-                        QBearing = Math.Max(MBearing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxFz")), Math.Abs(item.MgData.Field(Of Double)("MaxFz"))))
+                        MBearing = Math.Max(MBearing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxMy")), Math.Abs(item.MgData.Field(Of Double)("MinMy"))))
+                        QBearing = Math.Max(QBearing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxFz")), Math.Abs(item.MgData.Field(Of Double)("MinFz"))))
 
                         NmaxBearing = Math.Max(NmaxBearing, item.MgData.Field(Of Double)("maxFx"))
                         NminBearing = Math.Min(NminBearing, item.MgData.Field(Of Double)("minFx"))
 
-                        SmaxBearing = Math.Min(SmaxBearing, item.MgData.Field(Of Double)("MaxS"))
+                        SmaxBearing = Math.Max(SmaxBearing, item.MgData.Field(Of Double)("MaxS"))
                         SminBearing = Math.Min(SminBearing, item.MgData.Field(Of Double)("MinS"))
                     Else
-                        MUsing = Math.Max(MUsing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxMy")), Math.Abs(item.MgData.Field(Of Double)("MaxMy"))))
-                        QUsing = Math.Max(MUsing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxFz")), Math.Abs(item.MgData.Field(Of Double)("MaxFz"))))
+                        MUsing = Math.Max(MUsing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxMy")), Math.Abs(item.MgData.Field(Of Double)("MinMy"))))
+                        QUsing = Math.Max(QUsing, Math.Max(Math.Abs(item.MgData.Field(Of Double)("MaxFz")), Math.Abs(item.MgData.Field(Of Double)("MinFz"))))
 
                         NmaxUsing = Math.Max(NmaxUsing, item.MgData.Field(Of Double)("maxFx"))
                         NminUsing = Math.Min(NminUsing, item.MgData.Field(Of Double)("minFx"))
 
-                        SmaxUsing = Math.Min(SmaxUsing, item.MgData.Field(Of Double)("MaxS"))
+                        SmaxUsing = Math.Max(SmaxUsing, item.MgData.Field(Of Double)("MaxS"))
                         SminUsing = Math.Min(SminUsing, item.MgData.Field(Of Double)("MinS"))
                     End If
                 End If

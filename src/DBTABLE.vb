@@ -486,7 +486,7 @@ Public Class DBTABLE
     End Property
     Public Property Sort(ByVal index As Object) As Boolean
         Get
-            Return DataGridView1.ColumnHeadersVisible
+            Return DataGridView1.Columns(index).SortMode <> DataGridViewColumnSortMode.NotSortable
         End Get
         Set(ByVal value As Boolean)
             On Error Resume Next
@@ -502,7 +502,7 @@ Public Class DBTABLE
         Get
             Dim iOutIndex As Integer
             GetVisibleColumnIndex(index, iOutIndex)
-            Return DataGridView1.Columns(iOutIndex).ReadOnly
+            Return Not DataGridView1.Columns(iOutIndex).ReadOnly
         End Get
         Set(ByVal Value As Boolean)
             ' Disabling a column also freezes it and gives its cell template the row-header style.
@@ -1239,7 +1239,7 @@ Public Class DBTABLE
         Dim TempValue As Integer
         If M_AutoIncrement Or M_AutoIncrementID Then
             For i As Integer = 0 To DataGridView1.ColumnCount
-                For j As Integer = 0 To DataGridView1.ColumnCount
+                For j As Integer = 0 To DataGridView1.ColumnCount - 1
                     If DataGridView1.Columns(j).Visible And DataGridView1.Columns(j).DisplayIndex = i Then
                         colindex = j
                         GoTo 100

@@ -110,7 +110,7 @@ Friend Class DrawStructure
                             Next
                         End If
                     End If
-                    ' Only StructureSlab is passed to the window at the end of this method.
+                    ' Regions inside the soil go into their own shape, drawn in their own colour.
                     If Not WallRegion.IsInSideSoil Then
                         StructureSlab.Polygons.Add(WallPlane)
                     Else
@@ -183,6 +183,7 @@ Friend Class DrawStructure
             StructureSlab.GroundLines.Add(LineFrom)
         Next
         EasyDB.StructureKit.GetWindow.Shapes.AddNew(StructureSlab)
+        EasyDB.StructureKit.GetWindow.Shapes.AddNew(StructureSlabSoil)
     End Sub
 
     ''' <summary>

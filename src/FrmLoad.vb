@@ -575,7 +575,7 @@ Public Class FrmLoad
                 LoadName = CBOLOAD.SelectedItem.row("name") & ID
                 If mydataset.Tables("DesignLoad").Select("Name='" & LoadName & "'").Length = 0 Then
                     txtName.Text = LoadName
-                    Exit Sub
+                    Exit For
                 End If
             Next
             CmdAdd.Enabled = True

@@ -442,7 +442,7 @@ Partial Public Class FrmReport
         TABLE(1, 5) = Math.Round(drBucketPara.Item("UPBucketFlangeDL"), 1)
         TABLE(1, 6) = Math.Round(drBucketPara.Item("UPBucketFlangeDh1"), 1)
         TABLE(1, 7) = Math.Round(drBucketPara.Item("UPBucketFlangeDh2"), 1)
-        TABLE(1, 8) = Math.Round(drBucketPara.Item("UPBucketFlangeDh2"), 1)
+        TABLE(1, 8) = Math.Round(drBucketPara.Item("UPBucketFlangeDx"), 1)
         SETTING_DOCUMENT.WriteLine("表 上桶参数")
         inset_a_table(SETTING_DOCUMENT, TABLE, 9, 2, tablewides)
 
@@ -465,7 +465,7 @@ Partial Public Class FrmReport
         TABLE(1, 0) = Math.Round(drBucketPara.Item("DownBeamB"), 1)
         TABLE(1, 1) = Math.Round(drBucketPara.Item("DownBeamH"), 1)
         TABLE(1, 2) = Math.Round(drBucketPara.Item("DownBeamB1"), 1)
-        TABLE(1, 3) = Math.Round(drBucketPara.Item("DownBeamH2"), 1)
+        TABLE(1, 3) = Math.Round(drBucketPara.Item("DownBeamH1"), 1)
         TABLE(1, 4) = Math.Round(drBucketPara.Item("DownBeamH2"), 1)
         SETTING_DOCUMENT.SetTextAlign(EsWordTextAlign.emAlignCenter)
         SETTING_DOCUMENT.WriteLine("表 加强梁参数")

@@ -39,7 +39,8 @@ Friend Class SolveWallStable
 
 		WallStableParameter.StableParameter.ImportanceCoeffcient = WallSetParameterRow("StructureImportanceCoeffcient1")
 		' If CodeType is 1, the permitted coefficients come from the table and PileStableCoeff
-		' is fixed at 2. Otherwise only PileStableCoeff comes from the table.
+		' is fixed at 2. Otherwise only PileStableCoeff and the bottom-friction flag come from
+		' the table.
 		If WallSetParameterRow("CodeType") = 1 Then
 			WallStableParameter.StableParameter.CodeName = "SL"
 			WallStableParameter.StableParameter.PermitOverTurnStableCoefficient1 = mydataset.Tables("WallAnalyseParameter").Rows(0)("OverTurnStableCoeff1")
@@ -101,9 +102,7 @@ Friend Class SolveWallStable
 				StableLoadCombination.Combination3.Add(CombinationParamterItem)
 			End If
 		Next
-		' This is set after the code branch, so the solver always receives True whatever the
-		' table holds.
-		WallStableParameter.StableParameter.WithBottomFrictionForce = True
+		WallStableParameter.StableParameter.WithBottomFrictionForce = mydataset.Tables("WallAnalyseParameter").Rows(0)("WithBottomFrictionForce")
 		WallStableParameter.WallBottomx1 = Wall.FrontOverTurnX0
 		WallStableParameter.WallBottomx2 = Wall.BackOverTurnX0
 		WallStableParameter.Fak = mydataset.Tables("BucketParameter").Rows(0)("fak")

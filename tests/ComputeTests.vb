@@ -86,6 +86,9 @@ Public Class ComputeTests
             Assert.Equal(groups, Rows("BeamStirrupBarResult").Count)
             ' A new project has no piles.
             Assert.Empty(Rows("PileSectionCheckResult"))
+            ' The pile section goes to the solver with its own moments of inertia and section modulus.
+            Dim pile = Rows("PileSection")(0), section = Rows("BeamSection").Single(Function(r) CInt(r("ID")) = CInt(pile("ID")))
+            Assert.Equal({pile("Ix"), pile("Iy"), pile("W")}, {section("Ix1"), section("Iy1"), section("Wx1")})
         End Using
     End Sub
 

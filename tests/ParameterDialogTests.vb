@@ -226,6 +226,15 @@ Public Class ParameterDialogTests
         Assert.Empty(combos.Select("ID=4"))
         Assert.Equal(before, combos.Select("ID=1").Length)
 
+        ' A ground-load type on the removed 荷载定义 page proposes a free name and enables 添加 and 删除, also after a
+        ' type that disables them.
+        Dim loadType As ComboBox = Member(f, "CBOLOAD"), add As Button = Member(f, "CmdAdd"), delete As Button = Member(f, "cmdDelete")
+        loadType.SelectedValue = 1
+        Assert.False(add.Enabled)
+        loadType.SelectedValue = 8
+        Assert.Equal("地面荷载1", CType(Member(f, "txtName"), TextBox).Text)
+        Assert.True(add.Enabled AndAlso delete.Enabled)
+
         Click(f, "ButOK_Click")
         Assert.True(f.IsDisposed)
         Dim tree = Find(Of TreeView)(main, "COMMAND_TREE")

@@ -121,6 +121,11 @@ Public Class ResultReportTests
                 Assert.Contains(CStr(data.Tables("DesignLoadCombinationList").Rows(0)("LoadNames")), text)
                 Assert.Contains(CStr(data.Tables("PlaneForceResultLocation").Rows(0)("Name")), text)
                 Assert.Contains("表 梁内力包络值", text)
+                ' The upper-bucket and reinforcing-beam tables print each parameter in its own column.
+                Dim bucket = data.Tables("BucketParameter").Rows(0)
+                Dim cells = Function(heading As String) Regex.Matches(text.Substring(text.IndexOf(heading)), "\\cf\d+ ([^}]*)\}\\cell").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
+                Assert.Equal(CStr(Math.Round(bucket("UPBucketFlangeDx"), 1)), cells("表 上桶参数")(17))
+                Assert.Equal(CStr(Math.Round(bucket("DownBeamH1"), 1)), cells("表 加强梁参数")(8))
 
                 For Each i In {1, 5, 7}
                     Find(Of CheckBox)(report, "CheckBox" & i).Checked = False
