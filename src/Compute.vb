@@ -445,7 +445,7 @@ Public Class Compute
         '使用阶段压力不变
         r2.z1 = GroundLevel
         r2.z2 = DoubleBucket.DownBucketFloorLevel - DoubleBucket.DownBucketHeight
-        r2.h1 = DoubleBucket.DownBucketWallH
+        r2.h1 = DoubleBucket.DownDivisionPlateH
         FaceSections.Add(r2)
 
         r2 = New EsFaceSection
@@ -1796,9 +1796,9 @@ Public Class Compute
             ' x.
             If (Math.Abs(MyBeamSection.SectionNodes(n1, 2) - MyBeamSection.H) < 0.0001) And MyBeamSection.SectionNodes(n1, 1) < 0 Then
                 For n2 = 0 To 3
-                    t = t + 1
                     myNode(t, 1) = Sectionpoint(n2, 0)
                     myNode(t, 2) = Sectionpoint(n2, 1)
+                    t = t + 1
                 Next
             End If
             myNode(t, 1) = MyBeamSection.SectionNodes(n1, 1)
@@ -1923,7 +1923,7 @@ Public Class Compute
                     UsingCombinationMaxQ = Math.Max(UsingCombinationMaxQ, BeamR.Item("MaxQ"))
                 End If
                 If BeamR.Item("CombinationID") = 3 Then
-                    BearingCombinationMgMy = Math.Min(BearingCombinationMaxMy, BeamR.Item("MinM"))
+                    BearingCombinationMgMy = Math.Min(BearingCombinationMgMy, BeamR.Item("MinM"))
                     BearingCombinationMaxMy = Math.Max(BearingCombinationMaxMy, BeamR.Item("MaxM"))
                     BearingCombinationMaxQ = Math.Max(BearingCombinationMaxQ, BeamR.Item("MaxQ"))
                 End If
@@ -1994,6 +1994,8 @@ Public Class Compute
             BeamSteelBarResultR.Item("IsRatioOfReinforcementOk") = MySectionResult.IsRatioOfReinforcementOk
 
             '**************计算斜截面*************
+            MyBeamDesignShearForceValue.BearingShearForce = UsingCombinationMaxQ
+            MyBeamDesignShearForceValue.SeismicShearForce = BearingCombinationMaxQ
             MyStirrupResult = MyBeamSection.GetStirrupResult(MyLimitParameterUsing, MyStirrupParameter, MyBeamDesignShearForceValue, True, False)
 
             BeamSteelBarResultR = BeamStirrupBarDataTable.Rows.Add()

@@ -38,6 +38,8 @@ Namespace Easy.SectionDesign
     End Class
 
     Public Class EsSCBeamDesignShearForceValue
+        Public Property BearingShearForce As Double
+        Public Property SeismicShearForce As Double
     End Class
 
     Public Class EsSCPlaneDesignShearForceValue
