@@ -90,7 +90,7 @@ Public Class ComputeTests
             Dim pile = Rows("PileSection")(0), section = Rows("BeamSection").Single(Function(r) CInt(r("ID")) = CInt(pile("ID")))
             Assert.Equal({pile("Ix"), pile("Iy"), pile("W")}, {section("Ix1"), section("Iy1"), section("Wx1")})
             ' Both division plates of the using stage (sections 32 and 33) take the plate thickness.
-            Dim bucket = EasyDB.StructureKit.GetData().Tables("BucketParameter").Rows(0)
+            Dim bucket = Rows("BucketParameter")(0)
             Assert.Equal({bucket("DownDivisionPlateH"), bucket("DownDivisionPlateH")}, Rows("FaceSection").Where(Function(r) {32, 33}.Contains(CInt(r("ID")))).Select(Function(r) r("h1")))
         End Using
     End Sub
